@@ -1,0 +1,84 @@
+Partial Class frmNefuda
+    Inherits System.Windows.Forms.Form
+#Disable Warning BC42105 ' 戻り値を使用できない関数です。
+#Disable Warning BC42105 ' 値を返すことができません
+#Disable Warning BC42105 ' 関数は、すべてのパスで値を返すわけではありません。
+#Disable Warning BC36593 ' 関数を伴って使われる For Each 変数の型を確定できません
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents FrameData As System.Windows.Forms.GroupBox
+    Public WithEvents Picture2 As System.Windows.Forms.Panel
+    Public WithEvents lblJanCode_4 As System.Windows.Forms.Label
+    Public WithEvents lblJanCode_3 As System.Windows.Forms.Label
+    Public WithEvents lblJanCode_2 As System.Windows.Forms.Label
+    Public WithEvents lblJanCode_1 As System.Windows.Forms.Label
+    Public WithEvents _Label6_1 As System.Windows.Forms.Label
+    Public WithEvents lblJanCode_0 As System.Windows.Forms.Label
+    Public WithEvents lblPrice_4 As System.Windows.Forms.Label
+    Public WithEvents lblPrice_3 As System.Windows.Forms.Label
+    Public WithEvents lblPrice_2 As System.Windows.Forms.Label
+    Public WithEvents lblPrice_1 As System.Windows.Forms.Label
+    Public WithEvents lblName_4 As System.Windows.Forms.Label
+    Public WithEvents lblName_3 As System.Windows.Forms.Label
+    Public WithEvents lblName_2 As System.Windows.Forms.Label
+    Public WithEvents lblName_1 As System.Windows.Forms.Label
+    Public WithEvents lblHinban_4 As System.Windows.Forms.Label
+    Public WithEvents lblHinban_3 As System.Windows.Forms.Label
+    Public WithEvents lblHinban_2 As System.Windows.Forms.Label
+    Public WithEvents lblHinban_1 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents _Label1_1 As System.Windows.Forms.Label
+    Public WithEvents lblPrice_0 As System.Windows.Forms.Label
+    Public WithEvents lblName_0 As System.Windows.Forms.Label
+    Public WithEvents lblHinban_0 As System.Windows.Forms.Label
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Public WithEvents FramePage As System.Windows.Forms.GroupBox
+    Public WithEvents Picture8 As System.Windows.Forms.Panel
+    Public WithEvents Frame4 As System.Windows.Forms.GroupBox
+    Public WithEvents Picture10 As System.Windows.Forms.Panel
+    Public WithEvents cmbStartPos As System.Windows.Forms.ComboBox
+    Public WithEvents Frame6 As System.Windows.Forms.GroupBox
+    Public WithEvents Picture17 As System.Windows.Forms.Panel
+    Public WithEvents _Label15_3 As System.Windows.Forms.Label
+    Public WithEvents _Label15_2 As System.Windows.Forms.Label
+    Public WithEvents _Label15_1 As System.Windows.Forms.Label
+    Public WithEvents _Label15_0 As System.Windows.Forms.Label
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Public WithEvents Picture9 As System.Windows.Forms.Panel
+    Public WithEvents cmdCBorderColor_0 As System.Windows.Forms.Button
+    Public WithEvents CheckCLine As System.Windows.Forms.CheckBox
+    Public WithEvents lblCBorderColor As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Frame7 As System.Windows.Forms.GroupBox
+    Public WithEvents Picture18 As System.Windows.Forms.Panel
+    Public WithEvents OptionStyle_1 As System.Windows.Forms.RadioButton
+    Public WithEvents OptionStyle_0 As System.Windows.Forms.RadioButton
+    Public WithEvents Frame5 As System.Windows.Forms.GroupBox
+    Public WithEvents Picture16 As System.Windows.Forms.Panel
+    Public WithEvents CheckCardHeight As System.Windows.Forms.CheckBox
+    Public WithEvents CheckCardWidth As System.Windows.Forms.CheckBox
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents Picture1 As System.Windows.Forms.Panel
+    Public WithEvents cmbCountH As System.Windows.Forms.ComboBox
+    Public WithEvents cmbCountW As System.Windows.Forms.ComboBox
+    Public WithEvents _Label1_4 As System.Windows.Forms.Label
+    Public WithEvents _Label1_3 As System.Windows.Forms.Label
+    Public WithEvents _Label1_2 As System.Windows.Forms.Label
+    Public WithEvents _Label1_0 As System.Windows.Forms.Label
+    Public WithEvents FrameDesign As System.Windows.Forms.GroupBox
+    Public WithEvents Picture3 As System.Windows.Forms.Panel
+    Public WithEvents picCFontColor_3 As System.Windows.Forms.PictureBox
+End Class
+#Enable Warning BC36593 ' 関数を伴って使われる For Each 変数の型を確定できません
+#Enable Warning BC42105 ' 値を返すことができません
+#Enable Warning BC42105 ' 関数は、すべてのパスで値を返すわけではありません。
+#Enable Warning BC42105 ' 戻り値を使用できない関数です。

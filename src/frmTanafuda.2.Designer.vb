@@ -1,0 +1,72 @@
+Partial Class frmTanafuda
+    Inherits System.Windows.Forms.Form
+#Region "Windows フォーム デザイナで生成されたコード "
+
+        Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+        Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+        Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+        Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+        Public WithEvents Frame8 As System.Windows.Forms.GroupBox
+        Public WithEvents Picture19 As System.Windows.Forms.Panel
+        Public WithEvents cmbStartPos As System.Windows.Forms.ComboBox
+        Public WithEvents FrameKeisen As System.Windows.Forms.GroupBox
+        Public WithEvents Picture9 As System.Windows.Forms.Panel
+        Public WithEvents cmdColorLine As System.Windows.Forms.Button
+        Public WithEvents PicColorLine As System.Windows.Forms.PictureBox
+        Public WithEvents Check罫線 As System.Windows.Forms.CheckBox
+        Public WithEvents Label4 As System.Windows.Forms.Label
+        Public WithEvents Frame7 As System.Windows.Forms.GroupBox
+        Public WithEvents Picture18 As System.Windows.Forms.Panel
+        Public WithEvents OptionStyle_1 As System.Windows.Forms.RadioButton
+        Public WithEvents OptionStyle_0 As System.Windows.Forms.RadioButton
+        Public WithEvents FrameLot As System.Windows.Forms.GroupBox
+        Public WithEvents Picture8 As System.Windows.Forms.Panel
+        Public WithEvents cmbCountW As System.Windows.Forms.ComboBox
+        Public WithEvents cmbCountH As System.Windows.Forms.ComboBox
+        Public WithEvents _Label1_0 As System.Windows.Forms.Label
+        Public WithEvents _Label1_1 As System.Windows.Forms.Label
+        Public WithEvents _Label1_2 As System.Windows.Forms.Label
+        Public WithEvents _Label1_3 As System.Windows.Forms.Label
+        Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+        Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+        Public WithEvents Picture14 As System.Windows.Forms.Panel
+        Public WithEvents cmdBorderColor As System.Windows.Forms.Button
+        Public WithEvents picBorderColor As System.Windows.Forms.PictureBox
+        Public WithEvents cmbBorderStyle As System.Windows.Forms.ComboBox
+        Public WithEvents _Label19_3 As System.Windows.Forms.Label
+        Public WithEvents Label14 As System.Windows.Forms.Label
+        Public WithEvents Label15 As System.Windows.Forms.Label
+        Public WithEvents Label16 As System.Windows.Forms.Label
+        Public WithEvents Frame6 As System.Windows.Forms.GroupBox
+        Public WithEvents Picture17 As System.Windows.Forms.Panel
+        Public WithEvents _Label20_3 As System.Windows.Forms.Label
+        Public WithEvents _Label20_2 As System.Windows.Forms.Label
+        Public WithEvents _Label20_1 As System.Windows.Forms.Label
+        Public WithEvents _Label20_0 As System.Windows.Forms.Label
+        Public WithEvents Frame5 As System.Windows.Forms.GroupBox
+        Public WithEvents Picture16 As System.Windows.Forms.Panel
+        Public WithEvents CheckCardWidth As System.Windows.Forms.CheckBox
+        Public WithEvents CheckCardHeight As System.Windows.Forms.CheckBox
+        Public WithEvents Label18 As System.Windows.Forms.Label
+        Public WithEvents Label17 As System.Windows.Forms.Label
+        Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+        Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+        Public WithEvents CheckHeader As System.Windows.Forms.CheckBox
+        Public WithEvents CheckAlt As System.Windows.Forms.CheckBox
+        Public WithEvents CheckGoodNum As System.Windows.Forms.CheckBox
+        Public WithEvents picFontColor_Header As System.Windows.Forms.PictureBox
+        Public WithEvents cmdFont_Header As System.Windows.Forms.Button
+        Public WithEvents cmdFont_Hinban As System.Windows.Forms.Button
+        Public WithEvents picFontColor_Hinban As System.Windows.Forms.PictureBox
+        Public WithEvents cmdFont_Hinmei As System.Windows.Forms.Button
+        Public WithEvents picFontColor_Hinmei As System.Windows.Forms.PictureBox
+        Public WithEvents cmdFont_Kingaku As System.Windows.Forms.Button
+        Public WithEvents picFontColor_Kingaku As System.Windows.Forms.PictureBox
+        Public WithEvents cmdFont_Tax As System.Windows.Forms.Button
+        Public WithEvents picFontColor_Tax As System.Windows.Forms.PictureBox
+        Public WithEvents cmdFont_Alt As System.Windows.Forms.Button
+        Public WithEvents picFontColor_Alt As System.Windows.Forms.PictureBox
+        Public WithEvents _Label3_4 As System.Windows.Forms.Label
+        Public WithEvents _Label3_3 As System.Windows.Forms.Label
+#End Region
+End Class
