@@ -89,9 +89,9 @@ Friend Class dlgFont
                     w_size = frmTanafuda.lblFontSize_Header.Text
                     ' NumericUpDown keeps its default range of 0 to 100, so a stored size above
                     ' 100 throws here.
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
                     ' Any suffix other than "mm" is treated as points.
-                    If Right(w_size, 2) = "mm" Then
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -115,8 +115,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmTanafuda.lblFontName_Hinban.Text
 
                     w_size = frmTanafuda.lblFontSize_Hinban.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -136,8 +136,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmTanafuda.lblFontName_Hinmei.Text
 
                     w_size = frmTanafuda.lblFontSize_Hinmei.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -157,8 +157,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmTanafuda.lblFontName_Kingaku.Text
 
                     w_size = frmTanafuda.lblFontSize_Kingaku.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -178,8 +178,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmTanafuda.lblFontName_Tax.Text
 
                     w_size = frmTanafuda.lblFontSize_Tax.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -199,8 +199,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmTanafuda.lblFontName_Alt.Text
 
                     w_size = frmTanafuda.lblFontSize_Alt.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -223,8 +223,8 @@ Friend Class dlgFont
                     List1.Text = lblFontName.Text
 
                     w_size = frmTanafuda.lblFontSize_YMark.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -241,8 +241,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmNefuda.lblCFontName_0.Text
 
                     w_size = frmNefuda.lblCFontSize_0.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -262,8 +262,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmNefuda.lblCFontName_1.Text
 
                     w_size = frmNefuda.lblCFontSize_1.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -283,8 +283,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmNefuda.lblCFontName_2.Text
 
                     w_size = frmNefuda.lblCFontSize_2.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -304,8 +304,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmNefuda.lblCFontName_3.Text
 
                     w_size = frmNefuda.lblCFontSize_3.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"
@@ -325,8 +325,8 @@ Friend Class dlgFont
                     lblFontName.Text = frmNefuda.lblCFontName_4.Text
 
                     w_size = frmNefuda.lblCFontSize_4.Text
-                    NUDFontSize.Value = CDec(Left(w_size, Len(w_size) - 2))
-                    If Right(w_size, 2) = "mm" Then
+                    NUDFontSize.Value = CDec(Strings.Left(w_size, Len(w_size) - 2))
+                    If Strings.Right(w_size, 2) = "mm" Then
                         cmbTani.Text = "mm"
                     Else
                         cmbTani.Text = "pt"

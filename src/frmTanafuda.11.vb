@@ -232,7 +232,7 @@ Partial Friend Class frmTanafuda
             Dim lngCounts As Integer
             lngCounts = 0
 
-            Dim i3 As Integer
+            Dim i3, i4 As Integer
             ' One table is emitted per printed page of intBunkatsuW × intBunkatsuH cards. Full
             ' pages get class pagebreak, so a page break follows them, and the last partial page
             ' gets nobreak. Example: 25 items on a 3×4 grid (12 per page) makes pages 0 and 1

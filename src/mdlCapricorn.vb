@@ -3,6 +3,8 @@ Option Explicit On
 Imports Microsoft.VisualBasic.Compatibility
 Module mdlCapricorn
     Public Const vbWQ As String = """"
+    Public Const vbWindowBackground As Integer = &H80000005
+    Public Const vbButtonFace As Integer = &H8000000F
 	''' <summary>
 	''' Predefined root handles from 0x80000000 upward, written as signed 32-bit Integers and
 	''' therefore negative.
@@ -103,17 +105,9 @@ Module mdlCapricorn
 	Public strDCFontSize As String
 	Public strDCPadding As String
 	Public bytCTaxDouble As Byte
-	''' <summary>
-	''' These are ANSI entry points, so text passes through the system code page and characters
-	''' outside it do not survive.
-	''' </summary>
-	Public Declare Function GetPrivateProfileString Lib "KERNEL32.DLL" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-	Public Declare Function WritePrivateProfileString Lib "KERNEL32.DLL" Alias "WritePrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-    Private Const SW_SHOWNORMAL As Short = 1
+    Public Const SW_SHOWNORMAL As Short = 1
     Private Const SW_SHOWMINIMIZED As Short = 2
     Private Const SW_SHOWMAXIMIZED As Short = 3
-	Public Declare Function ShellExecute Lib "shell32.dll"  Alias "ShellExecuteA"(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-    Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal X As Integer, ByVal Y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
     Public Structure dataType
         Dim strDTHinban As String
         Dim strDTHinmei As String
