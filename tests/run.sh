@@ -5,11 +5,12 @@ cd "$(dirname "$0")"
 dotnet build HpcMakerCm.Tests.vbproj -nologo -v q
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 export MONO_IOMAP=all HOME="${TEST_HOME:-$(mktemp -d)}"
+log=$(mktemp)
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/HpcMakerCm.Tests.dll -noshadow | tee /tmp/hpcmaker-tests.log
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/HpcMakerCm.Tests.dll -noshadow | tee "$log"
 rc=${PIPESTATUS[0]}
 set -e
 # The plain closing line: "N passed, N failed".
 awk '/Total:/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } }
-     END { if (t == "") exit; printf "%d passed, %d failed\n", t - f - e, f + e }' /tmp/hpcmaker-tests.log
+     END { if (t == "") exit; printf "%d passed, %d failed\n", t - f - e, f + e }' "$log"
 exit "$rc"
