@@ -12,7 +12,9 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
     Public Module Support
 
+        ' As in VB6, text that reads as a number is formatted as that number.
         Public Function Format(ByVal Expression As Object, Optional ByVal Style As String = "") As String
+            If TypeOf Expression Is String AndAlso IsNumeric(Expression) Then Expression = CDbl(Expression)
             Return Strings.Format(Expression, Style)
         End Function
 
