@@ -1,0 +1,38 @@
+Imports System.Reflection
+Imports ClosedXML.Excel
+
+' The Excel import as frmMain runs it: ReadExcel reads the workbook through the Excel.Application
+' stand-in and fills ListView1.
+Public Class ExcelTests
+
+    <Fact>
+    Public Sub ImportingAWorkbookFillsTheListAndTitlesTheWindow()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        Using book As New XLWorkbook()
+            Dim sheet As IXLWorksheet = book.AddWorksheet("商品")
+            sheet.Cell(1, 1).Value = "A-01" : sheet.Cell(1, 2).Value = "りんご" : sheet.Cell(1, 3).Value = 12345.6
+            sheet.Cell(1, 4).Value = "国産" : sheet.Cell(1, 5).Value = "4901234567894B"
+            sheet.Cell(2, 1).Value = "A-02" : sheet.Cell(2, 2).Value = "みかん" : sheet.Cell(2, 3).Value = 98
+            sheet.Cell(2, 5).Value = "49123456"
+            sheet.Cell(3, 1).Value = 3 : sheet.Cell(3, 2).Value = "ぶどう" : sheet.Cell(3, 3).Value = 1000
+            sheet.Cell(5, 2).Value = "空行の後"
+            book.SaveAs(file)
+        End Using
+
+        Dim form As New frmMain()
+        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        GetType(frmMain).GetField("excelFileName", flags).SetValue(form, file)
+        GetType(frmMain).GetMethod("ReadExcel", flags).Invoke(form, Nothing)
+
+        Dim rows As String()() = form.ListView1.Items.Cast(Of ListViewItem)().Select(
+            Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
+        Assert.Equal({
+            New String() {"1", "A-01", "りんご", "12,346", "国産", "4901234567894"},
+            New String() {"2", "A-02", "みかん", "98", "", "49123456"},
+            New String() {"3", "3", "ぶどう", "1,000", "", ""}}, rows)
+        Assert.Equal("はいぱー値札作成 [" & Path.GetFileName(file) & "]", form.Text)
+        Assert.True(form.Enabled)
+        form.Dispose()
+    End Sub
+
+End Class
