@@ -83,7 +83,8 @@ Partial Friend Class frmMain
         strTaxIniPath = strAppDataPath & "\hpcmaker-tax.ini"
         Call SetTxtBackColor()
 
-        strBarCodePath = strAppDataPath & "\BarCode\"
+        ' Image.FromFile (PreViewBarCode) takes only the system's own separator.
+        strBarCodePath = Replace(strAppDataPath & "\BarCode\", "\", System.IO.Path.DirectorySeparatorChar)
 
         Me.Width = My.Settings.App_Width
         Me.Height = My.Settings.App_Height

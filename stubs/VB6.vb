@@ -13,6 +13,8 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
     Public Module Support
 
         Public Function Format(ByVal Expression As Object, Optional ByVal Style As String = "") As String
+            ' As in VB6, a numeric string takes a numeric style as the number it holds.
+            If Style <> "" AndAlso TypeOf Expression Is String AndAlso IsNumeric(Expression) Then Expression = CDbl(Expression)
             Return Strings.Format(Expression, Style)
         End Function
 

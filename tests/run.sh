@@ -3,7 +3,10 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build HpcMakerCm.Tests.vbproj -nologo -v q
-runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+# The runner sits beside the tests, so Application.StartupPath is the folder that holds the
+# program and the files shipped with it, as at a real start.
+cp "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/"* bin/Debug/net48/
+runner=bin/Debug/net48/xunit.console.exe
 export MONO_IOMAP=all HOME="${TEST_HOME:-$(mktemp -d)}"
 log=$(mktemp)
 set +e
