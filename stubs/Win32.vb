@@ -59,6 +59,8 @@ Namespace Win32
             If Not File.Exists(lpFile) AndAlso File.Exists(FilePath(lpFile)) Then lpFile = FilePath(lpFile)
             Try
                 Dim info As New ProcessStartInfo(lpFile, If(lpParameters, "")) With {.UseShellExecute = True}
+                ' Mono starts only programs itself; a document or URL goes to the desktop's opener.
+                If Environment.OSVersion.Platform = PlatformID.Unix Then info = New ProcessStartInfo("xdg-open", """" & lpFile & """") With {.UseShellExecute = False}
                 If Not String.IsNullOrEmpty(lpDirectory) Then info.WorkingDirectory = lpDirectory
                 Process.Start(info)
                 Return 42
