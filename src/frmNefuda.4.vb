@@ -260,7 +260,7 @@ ErrorHandler:
         Call ClearList()
     End Sub
 
-    Private Sub lblCLogo_Change()
+    Private Sub lblCLogo_Change() Handles lblCLogo.TextChanged
         On Error GoTo ErrorHandler
 
         ' This applies the same lock rule as Load: resizing and alignment work only while a logo

@@ -86,6 +86,17 @@ Partial Friend Class frmNefuda
 		lblCAlign_1.Text = GetIniFile(strFile, "CFontAlign", CStr(1))
 		picCFontColor_1.BackColor = System.Drawing.ColorTranslator.FromOle(DecBGR(GetIniFile(strFile, "CFontColor", CStr(1))))
 		
+		lblCFontName_2.Text = GetIniFile(strFile, "CFontName", CStr(2))
+		strTemp = GetIniFile(strFile, "CFontSize", CStr(2))
+		If InStr(1, strTemp, "mm", CompareMethod.Text) = 0 Then
+			lblCFontSize_2.Text = strTemp & "pt"
+		Else
+			lblCFontSize_2.Text = strTemp
+		End If
+		lblCFontStyle_2.Text = GetIniFile(strFile, "CFontStyle", CStr(2))
+		lblCAlign_2.Text = GetIniFile(strFile, "CFontAlign", CStr(2))
+		picCFontColor_2.BackColor = System.Drawing.ColorTranslator.FromOle(DecBGR(GetIniFile(strFile, "CFontColor", CStr(2))))
+		
 		strTemp = GetIniFile(strFile, "CFontName", CStr(3))
 		If strTemp <> "" Then
 			lblCFontName_3.Text = strTemp
