@@ -24,7 +24,7 @@ Partial Friend Class frmTanafuda
     Public WithEvents RadioButton5 As System.Windows.Forms.RadioButton
     Public WithEvents RadioButton2 As System.Windows.Forms.RadioButton
 
-    Private Sub cmbCountH_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbCountH_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cmbCountH.KeyPress
         '処理内容:入力データをチェック(半角数字と.を入れたあとはBackSpace,0～9と.以外を入力不能にする)
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Only backspace (8), "." (46) and the digits 0-9 (48-57) get through. Any other key
@@ -36,7 +36,7 @@ Partial Friend Class frmTanafuda
         ' Handled = True keeps the zeroed character from reaching the control.
         If KeyAscii = 0 Then eventArgs.Handled = True
     End Sub
-    Private Sub cmbCountW_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbCountW_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cmbCountW.KeyPress
         '処理内容:入力データをチェック(半角数字と.を入れたあとはBackSpace,0～9と.以外を入力不能にする)
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii <> 8 And KeyAscii <> 46 And (KeyAscii < 48 Or KeyAscii > 57) Then
@@ -187,7 +187,9 @@ Partial Friend Class frmTanafuda
             intWhichPage = 1
             Check比率.CheckState = System.Windows.Forms.CheckState.Unchecked
             Dim iCount As Short
-            ' This adds the heights 15 through 40, which is 26 entries.
+            ' This adds the heights 15 through 40, which is 26 entries, to a list emptied first:
+            ' Load runs again each time the form is opened.
+            cmbJanImageHeight.Items.Clear()
             For iCount = 15 To 40
                 cmbJanImageHeight.Items.Add(CStr(iCount))
             Next iCount

@@ -5,7 +5,7 @@ Partial Class frmTanafuda
     ''' Logo size, ratio, resize and alignment controls are usable only while a logo name is shown.
     ''' An empty label disables all six.
     ''' </summary>
-    Private Sub lblLogoName_Change()
+    Private Sub lblLogoName_Change() Handles lblLogoName.TextChanged
         If lblLogoName.Text = "" Then
             NUDLogoHeight.Enabled = False
             NUDLogoWidth.Enabled = False

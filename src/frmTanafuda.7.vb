@@ -304,9 +304,11 @@ Partial Friend Class frmTanafuda
 
 		' Positions run from 1 to rows times columns. For example, 3 rows by 4 columns gives start
 		' positions 1 to 12. The counts are read back from the combo text set above. Short
-		' arithmetic throws OverflowException on a product above 32767. Items are appended to
-		' whatever the list already holds.
+		' arithmetic throws OverflowException on a product above 32767. The list is emptied first:
+		' setting the counts above may already have filled it (SetStartPos), and a form opened
+		' again keeps its old items.
 		cntX = CShort(cmbCountH.Text) * CShort(cmbCountW.Text)
+		cmbStartPos.Items.Clear()
 		For cntY = 1 To cntX
 			cmbStartPos.Items.Add(CStr(cntY))
 		Next cntY
