@@ -3,6 +3,7 @@ Imports System.Text.RegularExpressions
 ' frmDaicyo as frmMain opens it (mnuDaicyo_Click, ShowDialog): 作成 writes the ledger page of
 ' frmMain.ListView1's items. Timers press the buttons and close the report boxes.
 Public Class DaicyoTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub CreateWritesPagesOfTheListsItemsWithBarcodesAndPageNumbers()

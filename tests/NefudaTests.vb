@@ -4,6 +4,7 @@ Imports System.Text.RegularExpressions
 
 ' frmNefuda as frmMain opens it: the cards from checked items, the preview and a saved design.
 Public Class NefudaTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub CheckedItemsMakeCardsPreviewAndDesignRoundTrip()
@@ -15,6 +16,7 @@ Public Class NefudaTests
 
         Dim main As frmMain = HpcMakerCm.My.MyProject.Forms.frmMain
         Dim form As frmNefuda = HpcMakerCm.My.MyProject.Forms.frmNefuda
+        main.ListView1.Items.Clear()
         For Each row As String() In {({"A-001", "りんごジュース", "198", "", "4901234567894"}), ({"B-002", "みかん 1kg", "1,280", "", "4912345678904"}), ({"C-003", "ぶどう", "500", "", ""})}
             Dim item As ListViewItem = main.ListView1.Items.Add(CStr(main.ListView1.Items.Count + 1))
             item.SubItems.AddRange(row)

@@ -3,6 +3,7 @@ Imports System.Drawing
 ' The files shipped beside the program: a fresh start copies the barcode images and the sample,
 ' and the main window's barcode preview draws the sample's items from the copied images.
 Public Class ShippedFilesTests
+    Inherits ProgramTest
 
     ' EAN: the left-hand odd-parity set; the right-hand set is its complement and the left-hand
     ' even-parity set the complement reversed. The lead digit is carried by the parity pattern.

@@ -1,12 +1,10 @@
 Imports System.Reflection
 
-' The forms' tests share the module's settings (strAppDataPath ...), so they must not run at once.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ' frmTanafuda as frmMain opens it (mnuTanafuda_Click, ShowDialog): 作成 writes temp.html of the
 ' list's items, the preview tab writes tempprev.html, and a design saved as .hdn opens again.
 ' Timers press the buttons, answer the file dialogs and close the report boxes.
 Public Class TanafudaTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub CreatePreviewAndADesignSavedAndOpenedAgain()

@@ -10,7 +10,7 @@ runner=bin/Debug/net48/xunit.console.exe
 export MONO_IOMAP=all HOME="${TEST_HOME:-$(mktemp -d)}"
 log=$(mktemp)
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/HpcMakerCm.Tests.dll -noshadow | tee "$log"
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/HpcMakerCm.Tests.dll -noshadow -noappdomain | tee "$log"
 rc=${PIPESTATUS[0]}
 set -e
 # The plain closing line: "N passed, N failed".
