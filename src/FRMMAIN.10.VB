@@ -14,7 +14,7 @@ Partial Friend Class frmMain
 		Dim dteTmp As Object
 		Dim lngTmp As Integer
 		
-		strTmp = GetReg(&H80000001, "Software\MQ SolmeLor\HpcMaker", "S")
+		strTmp = GetReg(&H80000001, "Software\BelleTo\HpcMaker", "S")
 		If strTmp <> "0" And strTmp <> "" Then
 			dteTmp = String2Date(strTmp)
 			If dteTmp > Today Then
