@@ -7,9 +7,8 @@ Public Class DaicyoTests
 
     <Fact>
     Public Sub CreateWritesPagesOfTheListsItemsWithBarcodesAndPageNumbers()
+        Driver.StartMain()
         Dim forms = HpcMakerCm.My.MyProject.Forms
-        strAppDataPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(strAppDataPath)
         intDCLinesInPage = 2 : bytDCPageNum = 1 : intDJanImageHeight = 30 : strDCPadding = "2"
         strDCFontName = "ＭＳ Ｐゴシック" : strDCFontSize = "11" : strDCLineColor = "#000000" : strDCBackColor = "#FFFF00"
         With forms.frmMain.ListView1.Items

@@ -4,6 +4,7 @@ Imports ClosedXML.Excel
 ' The Excel import as frmMain runs it: ReadExcel reads the workbook through the Excel.Application
 ' stand-in and fills ListView1.
 Public Class ExcelTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub ImportingAWorkbookFillsTheListAndTitlesTheWindow()
@@ -19,7 +20,7 @@ Public Class ExcelTests
             book.SaveAs(file)
         End Using
 
-        Dim form As New frmMain()
+        Dim form As frmMain = Driver.StartMain()
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
         GetType(frmMain).GetField("excelFileName", flags).SetValue(form, file)
         GetType(frmMain).GetMethod("ReadExcel", flags).Invoke(form, Nothing)
@@ -32,7 +33,6 @@ Public Class ExcelTests
             New String() {"3", "3", "ぶどう", "1,000", "", ""}}, rows)
         Assert.Equal("はいぱー値札作成 [" & Path.GetFileName(file) & "]", form.Text)
         Assert.True(form.Enabled)
-        form.Dispose()
     End Sub
 
 End Class

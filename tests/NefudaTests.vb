@@ -8,9 +8,8 @@ Public Class NefudaTests
 
     <Fact>
     Public Sub CheckedItemsMakeCardsPreviewAndDesignRoundTrip()
-        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        strAppDataPath = dir
+        HpcMakerCm.Tests.Driver.StartMain()
+        Dim dir As String = strAppDataPath
         curTax = 0.1 : bytIndicate = 0 : bytKirisute = 0
         intCBunkatuW = 5 : intCBunkatuH = 9 : intCJanImageHeight = 40
 

@@ -12,16 +12,7 @@ Public Class ShippedFilesTests
 
     <Fact>
     Public Sub FreshStartCopiesTheFilesAndThePreviewReadsBackTheSelectedCode()
-        ' Behind the trial check, on the trial's first day.
-        For Each v As String() In {({"R", "1"}), ({"F", "0"}), ({"S", Date2String(Today)})}
-            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\BelleTo\HpcMaker", v(0), v(1))
-        Next
-        Dim main As frmMain = HpcMakerCm.My.MyProject.Forms.frmMain
-        main.Show()
-        Dim until As Date = Now.AddSeconds(10)
-        Do While Not main.Enabled AndAlso Now < until   ' the splash
-            Application.DoEvents()
-        Loop
+        Dim main As frmMain = Driver.StartMain()
 
         Dim shipped As String = Application.StartupPath
         Assert.Equal(Directory.GetFiles(Path.Combine(shipped, "BarCode")).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n),

@@ -9,11 +9,7 @@ Public Class TanafudaTests
     <Fact>
     Public Sub CreatePreviewAndADesignSavedAndOpenedAgain()
         Dim forms = HpcMakerCm.My.MyProject.Forms
-        strAppDataPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        strMyDocPath = strAppDataPath
-        Directory.CreateDirectory(strAppDataPath)
-        ' The settings the program starts with: frmMain's GetInitial writes and reads the default INI.
-        GetType(frmMain).GetMethod("GetInitial", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(forms.frmMain, Nothing)
+        Driver.StartMain()
         With forms.frmMain.ListView1.Items
             .Clear()
             .Add(New ListViewItem({"1", "A-1", "りんご", "1100", "赤", "4901234567894"}))

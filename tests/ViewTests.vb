@@ -1,9 +1,9 @@
 ' dlgView as frmMain's menu opens it: OK applies the size to the list and to what SetInitial saves.
 Public Class ViewTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub DlgViewSetsTheListsFontSize()
-        Driver.Seed(Today)
         Dim size As Integer = 14
         Using Driver.Watch(Sub(f)
                                If TypeOf f Is dlgView Then
