@@ -259,8 +259,8 @@ Partial Class frmNefuda
         ' 32767 overflows Int16.
         lngTemp = CInt(cmbCountH.Text) * CInt(cmbCountW.Text)
 
-        ' Items are only added, never cleared, so running the fill twice lists each position
-        ' twice.
+        ' The list is emptied first: setting the counts above has already filled it (SetStartPos).
+        Me.cmbStartPos.Items.Clear()
         For lngCount = 1 To lngTemp
             Call Me.cmbStartPos.Items.Add(CStr(lngCount))
         Next

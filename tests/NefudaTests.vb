@@ -37,6 +37,7 @@ Public Class NefudaTests
         Dim saved(4), opened(4) As String
         Dim messages As New List(Of String)
         Dim failure As Exception = Nothing
+        Dim startPositions As Integer
 
         Dim closer As New Timer With {.Interval = 100}
         AddHandler closer.Tick, Sub()
@@ -48,6 +49,7 @@ Public Class NefudaTests
         AddHandler driver.Tick, Sub()
                                     driver.Stop()
                                     Try
+                                        startPositions = form.cmbStartPos.Items.Count
                                         form.mnuDefaultA_Click(Nothing, EventArgs.Empty)
                                         form.NUDCCount_0.Value = 2
                                         form.NUDCCount_1.Value = 1
@@ -80,6 +82,7 @@ Public Class NefudaTests
         closer.Stop()
 
         Assert.Null(failure)
+        Assert.Equal(5 * 9, startPositions)
         Assert.Equal({"はいぱー値札作成 EX"}, messages.ToArray())
         Dim html As String = File.ReadAllText(Path.Combine(dir, "ctemp.html"))
         Assert.Equal(2, Regex.Matches(html, "りんごジュース").Count)
