@@ -1,7 +1,6 @@
-Imports System.Reflection
 Imports ClosedXML.Excel
 
-' The Excel import as frmMain runs it: ReadExcel reads the workbook through the Excel.Application
+' The Excel import as frmMain's menu runs it: ReadExcel reads the workbook through the Excel.Application
 ' stand-in and fills ListView1.
 Public Class ExcelTests
     Inherits ProgramTest
@@ -20,10 +19,17 @@ Public Class ExcelTests
             book.SaveAs(file)
         End Using
 
+        ' 「Excelファイルのインポート」: the notice is accepted and the file named in the dialog.
         Dim form As frmMain = Driver.StartMain()
-        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-        GetType(frmMain).GetField("excelFileName", flags).SetValue(form, file)
-        GetType(frmMain).GetMethod("ReadExcel", flags).Invoke(form, Nothing)
+        Using Driver.Watch(Sub(f)
+                               If TypeOf f Is dlgExcelInfo Then CType(f, dlgExcelInfo).OK_Button.PerformClick()
+                               If f.Text = "Excelファイルのインポート" Then
+                                   f.ActiveControl.Text = file
+                                   f.AcceptButton.PerformClick()
+                               End If
+                           End Sub)
+            form.mnuReadExcel.PerformClick()
+        End Using
 
         Dim rows As String()() = form.ListView1.Items.Cast(Of ListViewItem)().Select(
             Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
