@@ -334,6 +334,7 @@ L0:
                 .SelectedItems(0).Checked = .Items(lngTargetIndex).Checked
                 .Items(lngTargetIndex).Checked = valChecked
                 .Items(lngTargetIndex).Selected = True
+                .Items(lngTargetIndex).Focused = True
                 blnChanged = True
                 ' Save stays disabled for a list that has never been given a file name, since
                 ' there is no path to overwrite.
@@ -377,6 +378,7 @@ L0:
                 .SelectedItems(0).Checked = .Items(lngTargetIndex).Checked
                 .Items(lngTargetIndex).Checked = valChecked
                 .Items(lngTargetIndex).Selected = True
+                .Items(lngTargetIndex).Focused = True
                 blnChanged = True
                 If Not strFileName = "" Then mnuSave.Enabled = True
                 .EnsureVisible(lngTargetIndex)
@@ -430,9 +432,11 @@ L0:
     End Sub
 
     Private Sub ListView1_ColumnClick1(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
-        ' Column 0 is never used for sorting. Assigning a sorter makes the list sort at once.
+        ' Column 0 is never used for sorting. Assigning a sorter makes the list sort at once; it
+        ' is taken off again, so the rows keep that order and later fills append as unsorted.
         If e.Column = 0 Then Exit Sub
         Me.ListView1.ListViewItemSorter = New ListViewItemComparer(e.Column)
+        Me.ListView1.ListViewItemSorter = Nothing
         If Me.ListView1.FocusedItem IsNot Nothing Then
             Me.ListView1.FocusedItem.EnsureVisible()
         End If

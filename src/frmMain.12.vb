@@ -80,7 +80,8 @@ Partial Friend Class frmMain
                                         Else
                                             .Items(pl2 - 1).SubItems.Insert(3, New ListViewItem.ListViewSubItem(Nothing, Format(xlsSheet.Cells(pl2, pl3).Value, "#,##0")))
                                         End If
-
+                                    Else
+                                        .Items(pl2 - 1).SubItems.Insert(3, New ListViewItem.ListViewSubItem(Nothing, ""))
                                     End If
 
                                 Case 5
@@ -134,7 +135,7 @@ Partial Friend Class frmMain
             End With
 
             'キャプションの変更
-            Me.Text = "はいぱー値札作成 [" & Dir(excelFileName, FileAttribute.Normal) & "]"
+            Me.Text = "はいぱー値札作成 64 [" & Dir(excelFileName, FileAttribute.Normal) & "]"
             '[名前を付けて保存]メニューを使用不能
             mnuSave.Enabled = False
 

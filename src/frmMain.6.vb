@@ -74,7 +74,7 @@ Partial Friend Class frmMain
 
     Public Sub mnuFind_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFind.Click
         If Me.ListView1.Items.Count = 0 Then
-            MsgBox("検索するデータがありません", MsgBoxStyle.Information, "はいぱー宛名ラベル作成")
+            MsgBox("検索するデータがありません", MsgBoxStyle.Information, "はいぱー値札作成 64")
         Else
             Try
                 If ListView1.FocusedItem.Selected = False Then

@@ -12,7 +12,7 @@ Public Class ExcelTests
             Dim sheet As IXLWorksheet = book.AddWorksheet("商品")
             sheet.Cell(1, 1).Value = "A-01" : sheet.Cell(1, 2).Value = "りんご" : sheet.Cell(1, 3).Value = 12345.6
             sheet.Cell(1, 4).Value = "国産" : sheet.Cell(1, 5).Value = "4901234567894B"
-            sheet.Cell(2, 1).Value = "A-02" : sheet.Cell(2, 2).Value = "みかん" : sheet.Cell(2, 3).Value = 98
+            sheet.Cell(2, 1).Value = "A-02" : sheet.Cell(2, 2).Value = "みかん"
             sheet.Cell(2, 5).Value = "49123456"
             sheet.Cell(3, 1).Value = 3 : sheet.Cell(3, 2).Value = "ぶどう" : sheet.Cell(3, 3).Value = 1000
             sheet.Cell(5, 2).Value = "空行の後"
@@ -23,6 +23,7 @@ Public Class ExcelTests
         Dim form As frmMain = Driver.StartMain()
         Using Driver.Watch(Sub(f)
                                If TypeOf f Is dlgExcelInfo Then CType(f, dlgExcelInfo).OK_Button.PerformClick()
+                               If f.Text = "エラー情報" Then f.Close()
                                If f.Text = "Excelファイルのインポート" Then
                                    f.ActiveControl.Text = file
                                    f.AcceptButton.PerformClick()
@@ -35,9 +36,9 @@ Public Class ExcelTests
             Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
         Assert.Equal({
             New String() {"1", "A-01", "りんご", "12,346", "国産", "4901234567894"},
-            New String() {"2", "A-02", "みかん", "98", "", "49123456"},
+            New String() {"2", "A-02", "みかん", "", "", "49123456"},
             New String() {"3", "3", "ぶどう", "1,000", "", ""}}, rows)
-        Assert.Equal("はいぱー値札作成 [" & Path.GetFileName(file) & "]", form.Text)
+        Assert.Equal("はいぱー値札作成 64 [" & Path.GetFileName(file) & "]", form.Text)
         Assert.True(form.Enabled)
     End Sub
 

@@ -32,4 +32,64 @@ Public Class MainTests
         Assert.Equal("はいぱー値札作成 64 [お茶.csv]", main.Text)
     End Sub
 
+    ' A list of three items in the file's order: C-3, A-1, B-2.
+    Private Function OpenFruit(ByVal main As frmMain) As String()()
+        Dim csv As String = Path.Combine(strMyDocPath, "果物.csv")
+        File.WriteAllLines(csv, {"""C-3"",""ぶどう"",300,"""",""B""", """A-1"",""りんご"",100,"""",""B""", """B-2"",""みかん"",200,"""",""B"""})
+        Using Driver.Watch(Sub(f)
+                               If f.Text = main.OpenFileDialog1.Title Then
+                                   f.ActiveControl.Text = csv
+                                   f.AcceptButton.PerformClick()
+                               ElseIf f.Modal Then
+                                   f.Close()
+                               End If
+                           End Sub)
+            main.mnuOpen_Click(Nothing, EventArgs.Empty)
+        End Using
+        Return Rows(main)
+    End Function
+
+    Private Function Rows(ByVal main As frmMain) As String()()
+        Return main.ListView1.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
+    End Function
+
+    ' The question that act asks is answered Yes, the button that doesn't cancel.
+    Private Sub Answer(ByVal act As Action)
+        Using Driver.Watch(Sub(f)
+                               If Not f.Modal Then Exit Sub
+                               Dim yes As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b IsNot f.CancelButton)
+                               If yes Is Nothing Then f.Close() Else yes.PerformClick()
+                           End Sub)
+            act()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AHeaderClickSortsOnceAndTheNextListIsReadWhole()
+        Dim main As frmMain = Driver.StartMain()
+        OpenFruit(main)
+        GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.ListView1, {New ColumnClickEventArgs(1)})
+        Assert.Equal({"A-1", "B-2", "C-3"}, Rows(main).Select(Function(r) r(1)).ToArray())
+
+        Assert.Equal({New String() {"1", "C-3", "ぶどう", "300", "", ""}, New String() {"2", "A-1", "りんご", "100", "", ""}, New String() {"3", "B-2", "みかん", "200", "", ""}}, OpenFruit(main))
+    End Sub
+
+    ' ↑ and ↓ carry the focus with the moved item, so 削除 and 登録 act on it.
+    <Fact>
+    Public Sub AMovedItemIsTheOneDeletedOrOverwritten()
+        Dim main As frmMain = Driver.StartMain()
+        OpenFruit(main)
+        main.ListView1.Items(1).Selected = True : main.ListView1.Items(1).Focused = True
+        main.cmdUp.PerformClick()
+        Answer(Sub() main.cmdDelete.PerformClick())
+        Assert.Equal({"C-3", "B-2"}, Rows(main).Select(Function(r) r(1)).ToArray())
+
+        main.ListView1.Items(0).Selected = True : main.ListView1.Items(0).Focused = True
+        main.mnuDown_Click(Nothing, EventArgs.Empty)
+        bytIndicate = 0
+        main.txt品番.Text = "C-4" : main.txt商品名.Text = "巨峰" : main.txt本体価格.Text = "400" : main.txtBarCode.Text = ""
+        Answer(Sub() main.mnuPutData_Click(Nothing, EventArgs.Empty))
+        Assert.Equal({"B-2", "C-4"}, Rows(main).Select(Function(r) r(1)).ToArray())
+    End Sub
+
 End Class

@@ -16,7 +16,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("655")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("761")> _
         Public Property App_Width() As Integer
             Get
                 Return CType(Me("App_Width"), Integer)
