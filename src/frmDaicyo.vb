@@ -96,7 +96,7 @@ Friend Class frmDaicyo
         strData.Add("<html>")
         strData.Add("<head>")
         strData.Add("<meta http-equiv=""X-UA-Compatible"" content=""IE=EmulateIE7"">")
-        strData.Add("<meta http-equiv=""content-type"" content=""text/html; charset=shift_jis"">")
+        strData.Add("<meta http-equiv=""content-type"" content=""text/html; charset=" & System.Text.Encoding.Default.WebName & """>")
         strData.Add("<meta http-equiv=""content-style-type"" content=""text/css"">")
         strData.Add("<title>はいぱー値札作成 EX</title>")
         strData.Add("<style type=""text/css""><!--")
@@ -175,7 +175,7 @@ Friend Class frmDaicyo
 
             If bytUsedBrowser = 1 And strBrowserPath <> "" And Dir(strBrowserPath) <> "" Then
                 Try
-                    Shell("""" & strBrowserPath & """ """ & strAppDataPath & "\dtemp.html""", vbNormalFocus)
+                    Shell("""" & strBrowserPath & """ """ & Replace(strAppDataPath & "\dtemp.html", "\", System.IO.Path.DirectorySeparatorChar) & """", vbNormalFocus)
                 Catch ex As Exception
                     MessageBox.Show("指定されたブラウザがが見つかりませんでした.", "表示", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ShowOrgBrowser()

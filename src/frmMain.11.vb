@@ -93,11 +93,11 @@ L0:
         Try
             Dim strPath As String
             strPath = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            strMyDocumentPath = strPath & "\GALVOVAN SolmeLor"    '成り行き
-            strMyDocPath = strMyDocumentPath & "\値札データ"    'データを保管
+            strMyDocumentPath = System.IO.Path.Combine(strPath, "GALVOVAN SolmeLor")    '成り行き
+            strMyDocPath = System.IO.Path.Combine(strMyDocumentPath, "値札データ")    'データを保管
             strPath = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-            strApplicationDataPath = strPath & "\GALVOVAN SolmeLor"  '成り行き
-            strAppDataPath = strApplicationDataPath & "\HpcMakerEx"  'テンプレート
+            strApplicationDataPath = System.IO.Path.Combine(strPath, "GALVOVAN SolmeLor")  '成り行き
+            strAppDataPath = System.IO.Path.Combine(strApplicationDataPath, "HpcMakerEx")  'テンプレート
             ProgramFilesPath = My.Computer.FileSystem.SpecialDirectories.ProgramFiles
         Catch ex As Exception
             ' The splash is closed first so the error box is not hidden behind it.

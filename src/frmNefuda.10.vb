@@ -149,7 +149,7 @@ CatchError:
                             ' Both paths are wrapped in quotes so paths containing spaces reach
                             ' the browser as single arguments. Shell starts the browser and
                             ' returns without waiting for it to close.
-                            shelltask = Shell("""" & strBrowserPath & """ """ & strAppDataPath & "\ctemp.html""", vbNormalFocus)
+                            shelltask = Shell("""" & strBrowserPath & """ """ & Replace(strAppDataPath & "\ctemp.html", "\", System.IO.Path.DirectorySeparatorChar) & """", vbNormalFocus)
                             ' Leaves the Select so the fallback after End If does not open a
                             ' second preview.
                             Exit Select

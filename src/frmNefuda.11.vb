@@ -230,9 +230,9 @@ Partial Class frmNefuda
                 Select Case bytCYMark
                     '後表示
                     Case 0
-                        ' The mark goes before the price, while strYMarkAF adds 円 after it. The
-                        ' page is declared shift_jis, where this code point is the one Japanese
-                        ' fonts draw as a yen sign.
+                        ' The mark goes before the price, while strYMarkAF adds 円 after it. On
+                        ' Japanese Windows the page is declared shift_jis, where this code point
+                        ' is the one Japanese fonts draw as a yen sign.
                         strYMark = "\"
                         strYMarkAF = ""
                         '円表示
@@ -368,7 +368,7 @@ Partial Class frmNefuda
         intLoop = intLoop + 1
         ' The Japanese text only displays correctly if the file is actually written in the
         ' encoding declared here.
-        astrHtml(intLoop) = "<meta http-equiv=""content-type"" content=""text/html; charset=shift_jis"">"
+        astrHtml(intLoop) = "<meta http-equiv=""content-type"" content=""text/html; charset=" & System.Text.Encoding.Default.WebName & """>"
         intLoop = intLoop + 1
         astrHtml(intLoop) = "<meta http-equiv=""content-style-type"" content=""text/css"">"
         intLoop = intLoop + 1

@@ -144,7 +144,7 @@ Partial Friend Class frmNefuda
         y = y + 1
         ' The declared charset must match the encoding PrintLine writes the file in, or Japanese
         ' text will not display correctly.
-        strSTempHtml(y) = "<meta http-equiv=""content-type"" content=""text/html; charset=shift_jis"">"
+        strSTempHtml(y) = "<meta http-equiv=""content-type"" content=""text/html; charset=" & System.Text.Encoding.Default.WebName & """>"
 
         y = y + 1
         strSTempHtml(y) = "<meta http-equiv=""content-style-type"" content=""text/css"">"

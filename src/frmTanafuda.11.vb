@@ -134,7 +134,7 @@ Partial Friend Class frmTanafuda
             bytWriteNum += 1
             ' The page declares Shift_JIS, so the bytes written below must be in that encoding for
             ' the Japanese text to display.
-            strData(bytWriteNum) = "<meta http-equiv=""content-type"" content=""text/html; charset=shift_jis"">"
+            strData(bytWriteNum) = "<meta http-equiv=""content-type"" content=""text/html; charset=" & System.Text.Encoding.Default.WebName & """>"
             bytWriteNum += 1
             strData(bytWriteNum) = "<meta http-equiv=""content-style-type"" content=""text/css"">"
             bytWriteNum += 1
@@ -445,7 +445,7 @@ Partial Friend Class frmTanafuda
                             ' The browser path and the page path are each quoted so that paths
                             ' with spaces pass as single arguments. The page opened is the
                             ' temp.html written by MakeHtmlFile.
-                            F = VB.Shell("""" & mdlCapricorn.strBrowserPath & """ """ & mdlCapricorn.strAppDataPath & "\temp.html""", vbNormalFocus)
+                            F = VB.Shell("""" & mdlCapricorn.strBrowserPath & """ """ & Replace(mdlCapricorn.strAppDataPath & "\temp.html", "\", System.IO.Path.DirectorySeparatorChar) & """", vbNormalFocus)
                         Catch ex As Exception
                             ' If Shell fails, the user is told and the page is still shown, in the
                             ' built-in browser.

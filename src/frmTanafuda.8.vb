@@ -161,7 +161,7 @@ Partial Friend Class frmTanafuda
 							Case 0 'Wa
 								If bytKirisute = 0 Then
 									' The backslash is the yen sign in the shift_jis page declared
-									' below.
+									' below on Japanese Windows.
 									strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(Int(CInt("2350") * curTax), "#,##0")
 								ElseIf bytKirisute = 1 Then
 									strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(Int(CInt("2350") * curTax + 0.5), "#,##0")
@@ -295,7 +295,7 @@ Partial Friend Class frmTanafuda
 			i = i + 1
 			' The text written by PrintLine has to be in this code page for the Japanese text to
 			' display.
-			strS(i) = "<meta http-equiv=""content-type"" content=""text/html; charset=shift_jis"">"
+			strS(i) = "<meta http-equiv=""content-type"" content=""text/html; charset=" & System.Text.Encoding.Default.WebName & """>"
 			i = i + 1
 			strS(i) = "<meta http-equiv=""content-style-type"" content=""text/css"">"
 			i = i + 1

@@ -56,7 +56,7 @@ Namespace Win32
         ''' <summary>Opens the file or URL with this machine's opener. Above 32 means it
         ''' started, as on Windows; 2 that the file is missing.</summary>
         Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-            If Not File.Exists(lpFile) AndAlso File.Exists(FilePath(lpFile)) Then lpFile = FilePath(lpFile)
+            If File.Exists(FilePath(lpFile)) Then lpFile = FilePath(lpFile)
             Try
                 Dim info As New ProcessStartInfo(lpFile, If(lpParameters, "")) With {.UseShellExecute = True}
                 ' Mono starts only programs itself; a document or URL goes to the desktop's opener.

@@ -18,7 +18,12 @@ Public Class DaicyoTests
             .Add(New ListViewItem({"3", "C-3", "ぶどう", "3,300", "", "4567891234540"}))
         End With
 
-        ' Step 1 makes the ledger of every row; step 2 of the one checked row; step 3 closes.
+        ' Step 1 makes the ledger of every row; step 2 of the one checked row; step 3 shows it in
+        ' the browser chosen in the settings, here a script that copies the page it is handed.
+        Dim browser As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".sh")
+        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "cat ""$1"" > ""$0.out""" & vbLf)
+        Shell("chmod +x """ & browser & """", AppWinStyle.Hide, True)
+        bytUsedBrowser = 1 : strBrowserPath = browser
         Dim written As New List(Of String)
         Dim steps As Integer = 0
         Dim clicker As New Timer With {.Interval = 200}
@@ -31,7 +36,9 @@ Public Class DaicyoTests
         AddHandler clicker.Tick, Sub()
                                      steps += 1
                                      If steps = 2 Then forms.frmMain.ListView1.Items(1).Checked = True
-                                     If steps < 3 Then
+                                     If steps = 3 Then
+                                         forms.frmDaicyo.cmdExplorer.PerformClick()
+                                     ElseIf steps < 3 Then
                                          forms.frmDaicyo.cmd作成.PerformClick()
                                          written.Add(File.ReadAllText(Path.Combine(strAppDataPath, "dtemp.html"), Text.Encoding.Default))
                                      Else
@@ -54,6 +61,13 @@ Public Class DaicyoTests
         Assert.Contains("みかん", written(1))
         Assert.DoesNotContain("りんご", written(1))
         Assert.DoesNotContain("ぶどう", written(1))
+
+        Dim wait As Date = Now.AddSeconds(10)
+        Do Until File.Exists(browser & ".out") OrElse Now > wait
+            Threading.Thread.Sleep(100)
+        Loop
+        Threading.Thread.Sleep(200)
+        Assert.Equal(written(1), File.ReadAllText(browser & ".out", Text.Encoding.Default))
     End Sub
 
 End Class

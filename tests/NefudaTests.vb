@@ -85,6 +85,10 @@ Public Class NefudaTests
         Assert.Equal(5 * 9, startPositions)
         Assert.Equal({"はいぱー値札作成 EX"}, messages.ToArray())
         Dim html As String = File.ReadAllText(Path.Combine(dir, "ctemp.html"))
+        ' The page declares the charset its bytes are in.
+        Dim bytes As Byte() = File.ReadAllBytes(Path.Combine(dir, "ctemp.html"))
+        Dim charset As String = Regex.Match(System.Text.Encoding.ASCII.GetString(bytes), "charset=([\w-]+)").Groups(1).Value
+        Assert.Contains("りんごジュース", System.Text.Encoding.GetEncoding(charset).GetString(bytes))
         Assert.Equal(2, Regex.Matches(html, "りんごジュース").Count)
         Assert.Equal(1, Regex.Matches(html, "みかん 1kg").Count)
         Assert.DoesNotContain("ぶどう", html)

@@ -17,12 +17,11 @@ Public Class TanafudaTests
             .Add(New ListViewItem({"3", "C-3", "ぶどう", "3300", "", "4567891234540"}))
         End With
         Dim hdn As String = Path.Combine(strAppDataPath, "棚札.hdn")
-        Dim dialogField = Function(d As FileDialog, n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
         Dim page As String = "", preview As String = "", startPositions As Integer
         Dim reset, reopened As Object() : reset = Nothing : reopened = Nothing
         Dim design = Function(t As frmTanafuda) New Object() {t.cmbCountW.Text, t.cmbCountH.Text, t.CheckHeader.Checked,
             t.cmbBorderStyle.Text, t.NUDBorderWidth.Value, t.NUDCardWidth.Value, t.NUDPaddingLeft.Value, t.ComboBox税込.SelectedIndex,
-            t.Option税表示_4.Checked, t.cmbYMark.Text, t.OptionStyle_1.Checked, t.cmbJanImageHeight.Text, t.lblFontSize_Kingaku.Text}
+            t.Option税表示_4.Checked, t.cmbYMark.Text, t.OptionStyle_1.Checked, t.cmbJanImageHeight.Text, t.lblFontSize_Kingaku.Text, t.txtSale.Text}
 
         Dim closer As New Timer With {.Interval = 100}
         AddHandler closer.Tick, Sub()
@@ -53,7 +52,7 @@ Public Class TanafudaTests
                                              t.TabControl1.SelectedIndex = 6
                                              preview = File.ReadAllText(Path.Combine(strAppDataPath, "tempprev.html"), Text.Encoding.Default)
                                          Case 3
-                                             t.cmbCountW.Text = "2" : t.cmbCountH.Text = "8" : t.CheckHeader.Checked = True
+                                             t.cmbCountW.Text = "2" : t.cmbCountH.Text = "8" : t.CheckHeader.Checked = True : t.txtSale.Text = "TOKKA"
                                              t.cmbBorderStyle.Text = "点線" : t.NUDBorderWidth.Value = 3 : t.NUDCardWidth.Value = 80 : t.NUDPaddingLeft.Value = 5
                                              t.ComboBox税込.SelectedIndex = 0 : t.Option税表示_4.Checked = True : t.cmbYMark.Text = "「円」を付ける"
                                              t.OptionStyle_1.Checked = True : t.cmbJanImageHeight.Text = "25" : t.lblFontSize_Kingaku.Text = "9mm"
@@ -79,9 +78,59 @@ Public Class TanafudaTests
         Assert.Contains("<td class=""area6"" colspan=""3"">49123456</td>", page)
         Assert.Contains("4567891234540", preview)
 
-        Assert.Equal(New Object() {"3", "4", False, "(枠飾りなし)", 0D, 60D, 2D, 1, False, "「\」を付ける", False, "40", "34pt"}, reset)
-        Assert.Equal(New Object() {"2", "8", True, "点線", 3D, 80D, 5D, 0, True, "「円」を付ける", True, "25", "9mm"}, reopened)
+        Assert.Equal(New Object() {"3", "4", False, "(枠飾りなし)", 0D, 60D, 2D, 1, False, "「\」を付ける", False, "40", "34pt", reset(13)}, reset)
+        Assert.Equal(New Object() {"2", "8", True, "点線", 3D, 80D, 5D, 0, True, "「円」を付ける", True, "25", "9mm", "TOKKA"}, reopened)
         Assert.Equal("棚札作成ツール [棚札.hdn]", forms.frmTanafuda.Text)
+    End Sub
+
+    Private Shared Function dialogField(ByVal d As FileDialog, ByVal n As String) As Object
+        Return GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
+    End Function
+
+    ' 参照 opens in the data folder; an image chosen there by its name alone becomes the logo.
+    <Fact>
+    Public Sub ALogoChosenInTheDataFolderLoads()
+        Dim forms = HpcMakerCm.My.MyProject.Forms
+        Driver.StartMain()
+        forms.frmMain.ListView1.Items.Add(New ListViewItem({"1", "A-1", "りんご", "1100", "", ""}))
+        Using logo As New Drawing.Bitmap(40, 20), gif As New MemoryStream()
+            logo.Save(gif, Drawing.Imaging.ImageFormat.Gif)
+            File.WriteAllBytes(Path.Combine(strMyDocPath, "ロゴ.gif"), gif.ToArray())
+        End Using
+        ' The dialog is answered once, on its third tick, when Mono's file view has drawn the
+        ' image's thumbnail (a click while it draws waits for it forever).
+        Dim loaded As Object() = Nothing, ticks As Integer = 0
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    Dim d As OpenFileDialog = forms.frmTanafuda.OpenFileDialog1
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If TypeOf f Is frmTanafuda OrElse TypeOf f Is frmMain Then Continue For
+                                        If f Is dialogField(d, "form") AndAlso ticks < 3 Then
+                                            ticks += 1
+                                            If ticks < 3 Then Continue For
+                                            CType(dialogField(d, "fileNameComboBox"), ComboBox).Text = "ロゴ.gif"
+                                            CType(dialogField(d, "openSaveButton"), Button).PerformClick()
+                                        Else
+                                            f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        Dim clicker As New Timer With {.Interval = 200}
+        AddHandler clicker.Tick, Sub()
+                                     clicker.Stop()
+                                     Dim t = forms.frmTanafuda
+                                     t.TabControl1.SelectedIndex = 5
+                                     t.CheckLogo.Checked = True
+                                     t.cmdLogoName.PerformClick()
+                                     loaded = {t.ImageLogo.Image IsNot Nothing, t.NUDLogoWidth.Value, t.NUDLogoHeight.Value}
+                                     t.Close()
+                                 End Sub
+        clicker.Start()
+        closer.Start()
+        forms.frmMain.mnuTanafuda_Click(Nothing, EventArgs.Empty)
+        closer.Stop()
+
+        Assert.Equal(New Object() {True, 40D, 20D}, loaded)
     End Sub
 
 End Class
