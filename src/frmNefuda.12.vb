@@ -341,6 +341,15 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
+    ' The box that the user goes into drives the other one.
+    Private Sub NUDLogoWidth_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDLogoWidth.Enter
+        bytWhichtxt = 0
+    End Sub
+
+    Private Sub NUDLogoHeight_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDLogoHeight.Enter
+        bytWhichtxt = 1
+    End Sub
+
     Private Sub NUDLogoHeight_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDLogoHeight.ValueChanged
         'If checked selected keep height/width ratio
         'Alter accordingly to ratio and based on which is selected

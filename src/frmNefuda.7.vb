@@ -125,8 +125,9 @@ Partial Friend Class frmNefuda
         '保存先
         intSFF = FreeFile()
         ' One array entry is one output line. The size must cover the header lines, plus per page
-        ' the table open and close, plus per row "<tr>", W cells, one unset slot and "</tr>".
-        ReDim strSTempHtml(lngCount * 5 + 256)
+        ' the table open and close, plus per row "<tr>", W cells, one unset slot and "</tr>":
+        ' six lines a card when a page holds one.
+        ReDim strSTempHtml(lngCount * 6 + 256)
 
         '頭部の作成
         y = 1

@@ -91,6 +91,8 @@ Partial Friend Class frmTanafuda
             picFontColor_Kingaku.BackColor = ColorTranslator.FromOle(DecBGR(GetIniFile(strDesignName, "FontColor", "3")))
             picFontColor_Tax.BackColor = ColorTranslator.FromOle(DecBGR(GetIniFile(strDesignName, "FontColor", "4")))
             picFontColor_Alt.BackColor = ColorTranslator.FromOle(DecBGR(GetIniFile(strDesignName, "FontColor", "5")))
+            ' Checking the box reloads the last-used header, so the design's own follows it.
+            CheckHeader.CheckState = CByte(GetIniFile(strDesignName, "Header", "check"))
             PicColorH.BackColor = ColorTranslator.FromOle(DecBGR(GetIniFile(strDesignName, "BackColor", "H")))
             txtSale.Text = GetIniFile(strDesignName, "Header", "string")
             ' CByte throws on an empty, non-numeric or over-255 value, and that aborts every
@@ -155,7 +157,6 @@ Partial Friend Class frmTanafuda
                 Case Else
                     RadioButton3.Checked = True
             End Select
-            CheckHeader.CheckState = CByte(GetIniFile(strDesignName, "Header", "check"))
             ' Only 0 and 1 are handled. An indeterminate state (2) leaves the header font button
             ' and labels as they were.
             Select Case CheckHeader.CheckState

@@ -99,4 +99,54 @@ Public Class NefudaTests
         Assert.Equal(saved, opened)
     End Sub
 
+    ' frmNefuda opened from frmMain's menu for one checked item; act runs on it, then it closes.
+    ' The logo dialog is answered with ロゴ.gif, and other windows are closed.
+    Private Sub WithCards(ByVal act As Action(Of frmNefuda))
+        HpcMakerCm.Tests.Driver.StartMain()
+        HpcMakerCm.Tests.Driver.PutLogo()
+        Dim main As frmMain = HpcMakerCm.My.MyProject.Forms.frmMain
+        Dim form As frmNefuda = HpcMakerCm.My.MyProject.Forms.frmNefuda
+        main.ListView1.Items.Clear()
+        main.ListView1.Items.Add(New ListViewItem({"1", "A-001", "りんごジュース", "198", "", "4901234567894"})).Checked = True
+        Dim clicker As New Timer With {.Interval = 200}
+        AddHandler clicker.Tick, Sub()
+                                    clicker.Stop()
+                                    Try
+                                        act(form)
+                                    Finally
+                                        form.cmdQuit.PerformClick()
+                                    End Try
+                                End Sub
+        clicker.Start()
+        Using Driver.AnswerOnce(form.OpenFileDialog1, "ロゴ.gif", main, form)
+            main.mnuCyoufu_Click(Nothing, EventArgs.Empty)
+        End Using
+    End Sub
+
+    ' With 縦横比を保つ, a height typed into its box sets the logo's width.
+    <Fact>
+    Public Sub TheLogosHeightDrivesItsWidthWhenTheRatioIsKept()
+        Dim width As Decimal
+        WithCards(Sub(form)
+                      form.TabControl1.SelectedIndex = 3
+                      form.CheckLogo.Checked = True
+                      form.cmdCLogo.PerformClick()
+                      form.Check比率.Checked = True
+                      form.NUDLogoHeight.Focus()
+                      form.NUDLogoHeight.Value = 10
+                      width = form.NUDLogoWidth.Value
+                  End Sub)
+        Assert.Equal(20D, width)
+    End Sub
+
+    <Fact>
+    Public Sub OneCardAPageWritesEveryCard()
+        WithCards(Sub(form)
+                      form.cmbCountW.Text = "1" : form.cmbCountH.Text = "1"
+                      form.NUDCCount_0.Value = 300
+                      form.cmd作成.PerformClick()
+                  End Sub)
+        Assert.Equal(300, Regex.Matches(File.ReadAllText(Path.Combine(strAppDataPath, "ctemp.html")), "りんごジュース").Count)
+    End Sub
+
 End Class

@@ -64,6 +64,42 @@ Friend Module Driver
         Return main
     End Function
 
+    ' A private part of Mono's file dialog: "form", "fileNameComboBox" or "openSaveButton".
+    Function DialogField(ByVal d As FileDialog, ByVal name As String) As Object
+        Return GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d)
+    End Function
+
+    ' A 40 x 20 image, ロゴ.gif, in the data folder that the logo dialogs open in.
+    Sub PutLogo()
+        Using logo As New Drawing.Bitmap(40, 20), gif As New MemoryStream()
+            logo.Save(gif, Drawing.Imaging.ImageFormat.Gif)
+            File.WriteAllBytes(Path.Combine(strMyDocPath, "ロゴ.gif"), gif.ToArray())
+        End Using
+    End Sub
+
+    ' Types name into the file dialog d once, on its third tick, when Mono's file view has drawn
+    ' the images' thumbnails (a click while it draws waits for them forever), and closes every
+    ' other window that shows but those kept.
+    Function AnswerOnce(ByVal d As FileDialog, ByVal name As String, ByVal ParamArray keep As Form()) As IDisposable
+        Dim ticks As Integer = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If keep.Contains(f) Then Continue For
+                                   If f Is DialogField(d, "form") AndAlso ticks < 3 Then
+                                       ticks += 1
+                                       If ticks < 3 Then Continue For
+                                       CType(DialogField(d, "fileNameComboBox"), ComboBox).Text = name
+                                       CType(DialogField(d, "openSaveButton"), Button).PerformClick()
+                                   Else
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
     ' Calls act each time a form shows (a shown dialog gets a new window), outside the timer's
     ' tick so that a dialog act opens is seen in turn.
     Function Watch(ByVal act As Action(Of Form)) As IDisposable

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' frmTanafuda as frmMain opens it (mnuTanafuda_Click, ShowDialog): 作成 writes temp.html of the
 ' list's items, the preview tab writes tempprev.html, and a design saved as .hdn opens again.
 ' Timers press the buttons, answer the file dialogs and close the report boxes.
@@ -28,13 +26,13 @@ Public Class TanafudaTests
                                     Dim t = forms.frmTanafuda
                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                         If TypeOf f Is frmTanafuda OrElse TypeOf f Is frmMain Then Continue For
-                                        Dim d As FileDialog = If(f Is dialogField(t.SaveFileDialog1, "form"), t.SaveFileDialog1,
-                                                              If(f Is dialogField(t.OpenFileDialog1, "form"), CType(t.OpenFileDialog1, FileDialog), Nothing))
+                                        Dim d As FileDialog = If(f Is DialogField(t.SaveFileDialog1, "form"), t.SaveFileDialog1,
+                                                              If(f Is DialogField(t.OpenFileDialog1, "form"), CType(t.OpenFileDialog1, FileDialog), Nothing))
                                         If d Is Nothing Then
                                             f.Close()
                                         Else
-                                            CType(dialogField(d, "fileNameComboBox"), ComboBox).Text = hdn
-                                            CType(dialogField(d, "openSaveButton"), Button).PerformClick()
+                                            CType(DialogField(d, "fileNameComboBox"), ComboBox).Text = hdn
+                                            CType(DialogField(d, "openSaveButton"), Button).PerformClick()
                                         End If
                                     Next
                                 End Sub
@@ -83,38 +81,14 @@ Public Class TanafudaTests
         Assert.Equal("棚札作成ツール [棚札.hdn]", forms.frmTanafuda.Text)
     End Sub
 
-    Private Shared Function dialogField(ByVal d As FileDialog, ByVal n As String) As Object
-        Return GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
-    End Function
-
     ' 参照 opens in the data folder; an image chosen there by its name alone becomes the logo.
     <Fact>
     Public Sub ALogoChosenInTheDataFolderLoads()
         Dim forms = HpcMakerCm.My.MyProject.Forms
         Driver.StartMain()
         forms.frmMain.ListView1.Items.Add(New ListViewItem({"1", "A-1", "りんご", "1100", "", ""}))
-        Using logo As New Drawing.Bitmap(40, 20), gif As New MemoryStream()
-            logo.Save(gif, Drawing.Imaging.ImageFormat.Gif)
-            File.WriteAllBytes(Path.Combine(strMyDocPath, "ロゴ.gif"), gif.ToArray())
-        End Using
-        ' The dialog is answered once, on its third tick, when Mono's file view has drawn the
-        ' image's thumbnail (a click while it draws waits for it forever).
-        Dim loaded As Object() = Nothing, ticks As Integer = 0
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub()
-                                    Dim d As OpenFileDialog = forms.frmTanafuda.OpenFileDialog1
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If TypeOf f Is frmTanafuda OrElse TypeOf f Is frmMain Then Continue For
-                                        If f Is dialogField(d, "form") AndAlso ticks < 3 Then
-                                            ticks += 1
-                                            If ticks < 3 Then Continue For
-                                            CType(dialogField(d, "fileNameComboBox"), ComboBox).Text = "ロゴ.gif"
-                                            CType(dialogField(d, "openSaveButton"), Button).PerformClick()
-                                        Else
-                                            f.Close()
-                                        End If
-                                    Next
-                                End Sub
+        Driver.PutLogo()
+        Dim loaded As Object() = Nothing
         Dim clicker As New Timer With {.Interval = 200}
         AddHandler clicker.Tick, Sub()
                                      clicker.Stop()
@@ -126,9 +100,9 @@ Public Class TanafudaTests
                                      t.Close()
                                  End Sub
         clicker.Start()
-        closer.Start()
-        forms.frmMain.mnuTanafuda_Click(Nothing, EventArgs.Empty)
-        closer.Stop()
+        Using Driver.AnswerOnce(forms.frmTanafuda.OpenFileDialog1, "ロゴ.gif", forms.frmMain, forms.frmTanafuda)
+            forms.frmMain.mnuTanafuda_Click(Nothing, EventArgs.Empty)
+        End Using
 
         Assert.Equal(New Object() {True, 40D, 20D}, loaded)
     End Sub
