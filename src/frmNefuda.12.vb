@@ -341,12 +341,13 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
-    ' The box that the user goes into drives the other one.
-    Private Sub NUDLogoWidth_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDLogoWidth.Enter
+    ' The box that the user goes into drives the other one. GotFocus comes after the box that
+    ' was left has taken its typed value, where Enter may come before it.
+    Private Sub NUDLogoWidth_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDLogoWidth.GotFocus
         bytWhichtxt = 0
     End Sub
 
-    Private Sub NUDLogoHeight_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDLogoHeight.Enter
+    Private Sub NUDLogoHeight_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDLogoHeight.GotFocus
         bytWhichtxt = 1
     End Sub
 
