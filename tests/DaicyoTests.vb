@@ -63,10 +63,9 @@ Public Class DaicyoTests
         Assert.DoesNotContain("ぶどう", written(1))
 
         Dim wait As Date = Now.AddSeconds(10)
-        Do Until File.Exists(browser & ".out") OrElse Now > wait
+        Do Until (File.Exists(browser & ".out") AndAlso New FileInfo(browser & ".out").Length > 0) OrElse Now > wait
             Threading.Thread.Sleep(100)
         Loop
-        Threading.Thread.Sleep(200)
         Assert.Equal(written(1), File.ReadAllText(browser & ".out", Text.Encoding.Default))
     End Sub
 

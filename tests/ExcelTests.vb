@@ -32,8 +32,7 @@ Public Class ExcelTests
             form.mnuReadExcel.PerformClick()
         End Using
 
-        Dim rows As String()() = form.ListView1.Items.Cast(Of ListViewItem)().Select(
-            Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
+        Dim rows As String()() = Driver.Rows(form)
         Assert.Equal({
             New String() {"1", "A-01", "りんご", "12,346", "国産", "4901234567894"},
             New String() {"2", "A-02", "みかん", "", "", "49123456"},

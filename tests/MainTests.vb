@@ -46,11 +46,7 @@ Public Class MainTests
                            End Sub)
             main.mnuOpen_Click(Nothing, EventArgs.Empty)
         End Using
-        Return Rows(main)
-    End Function
-
-    Private Function Rows(ByVal main As frmMain) As String()()
-        Return main.ListView1.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
+        Return Driver.Rows(main)
     End Function
 
     ' The question that act asks is answered Yes, the button that doesn't cancel.
@@ -69,7 +65,7 @@ Public Class MainTests
         Dim main As frmMain = Driver.StartMain()
         OpenFruit(main)
         GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.ListView1, {New ColumnClickEventArgs(1)})
-        Assert.Equal({"A-1", "B-2", "C-3"}, Rows(main).Select(Function(r) r(1)).ToArray())
+        Assert.Equal({"A-1", "B-2", "C-3"}, Driver.Rows(main).Select(Function(r) r(1)).ToArray())
 
         Assert.Equal({New String() {"1", "C-3", "ぶどう", "300", "", ""}, New String() {"2", "A-1", "りんご", "100", "", ""}, New String() {"3", "B-2", "みかん", "200", "", ""}}, OpenFruit(main))
     End Sub
@@ -82,14 +78,14 @@ Public Class MainTests
         main.ListView1.Items(1).Selected = True : main.ListView1.Items(1).Focused = True
         main.cmdUp.PerformClick()
         Answer(Sub() main.cmdDelete.PerformClick())
-        Assert.Equal({"C-3", "B-2"}, Rows(main).Select(Function(r) r(1)).ToArray())
+        Assert.Equal({"C-3", "B-2"}, Driver.Rows(main).Select(Function(r) r(1)).ToArray())
 
         main.ListView1.Items(0).Selected = True : main.ListView1.Items(0).Focused = True
         main.mnuDown_Click(Nothing, EventArgs.Empty)
         bytIndicate = 0
         main.txt品番.Text = "C-4" : main.txt商品名.Text = "巨峰" : main.txt本体価格.Text = "400" : main.txtBarCode.Text = ""
         Answer(Sub() main.mnuPutData_Click(Nothing, EventArgs.Empty))
-        Assert.Equal({"B-2", "C-4"}, Rows(main).Select(Function(r) r(1)).ToArray())
+        Assert.Equal({"B-2", "C-4"}, Driver.Rows(main).Select(Function(r) r(1)).ToArray())
     End Sub
 
 End Class

@@ -102,8 +102,8 @@ Public Class NefudaTests
     ' frmNefuda opened from frmMain's menu for one checked item; act runs on it, then it closes.
     ' The logo dialog is answered with ロゴ.gif, and other windows are closed.
     Private Sub WithCards(ByVal act As Action(Of frmNefuda))
-        HpcMakerCm.Tests.Driver.StartMain()
-        HpcMakerCm.Tests.Driver.PutLogo()
+        Driver.StartMain()
+        Driver.PutLogo()
         Dim main As frmMain = HpcMakerCm.My.MyProject.Forms.frmMain
         Dim form As frmNefuda = HpcMakerCm.My.MyProject.Forms.frmNefuda
         main.ListView1.Items.Clear()

@@ -64,6 +64,11 @@ Friend Module Driver
         Return main
     End Function
 
+    ' The texts of the list's rows, subitem by subitem.
+    Function Rows(ByVal main As frmMain) As String()()
+        Return main.ListView1.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
+    End Function
+
     ' A private part of Mono's file dialog: "form", "fileNameComboBox" or "openSaveButton".
     Function DialogField(ByVal d As FileDialog, ByVal name As String) As Object
         Return GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d)

@@ -76,7 +76,7 @@ Public Class TanafudaTests
         Assert.Contains("<td class=""area6"" colspan=""3"">49123456</td>", page)
         Assert.Contains("4567891234540", preview)
 
-        Assert.Equal(New Object() {"3", "4", False, "(枠飾りなし)", 0D, 60D, 2D, 1, False, "「\」を付ける", False, "40", "34pt", reset(13)}, reset)
+        Assert.Equal(New Object() {"3", "4", False, "(枠飾りなし)", 0D, 60D, 2D, 1, False, "「\」を付ける", False, "40", "34pt", "SALE"}, reset)
         Assert.Equal(New Object() {"2", "8", True, "点線", 3D, 80D, 5D, 0, True, "「円」を付ける", True, "25", "9mm", "TOKKA"}, reopened)
         Assert.Equal("棚札作成ツール [棚札.hdn]", forms.frmTanafuda.Text)
     End Sub
