@@ -69,10 +69,10 @@ ERR602_02:
 		frmMain.mnuFind.Enabled = True
 		objDataListView = frmMain.ListView1
 		objDataListView.Focus()
-		' A zero item count means False here. The edit buttons come back only when the focused
-		' item is also selected.
+		' A zero item count means False here. The edit buttons come back only when an item has
+		' the focus and is also selected.
 		If objDataListView.Items.Count Then
-			If (objDataListView.FocusedItem.Selected = True) Then
+			If objDataListView.FocusedItem IsNot Nothing AndAlso objDataListView.FocusedItem.Selected = True Then
 				frmMain.cmd新規.Enabled = True
 				frmMain.cmdDelete.Enabled = True
 			End If

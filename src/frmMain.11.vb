@@ -208,12 +208,11 @@ L0:
                 End If
             Else
                 WriteFile()
-                MsgBox(strFileName & " を上書き保存しました.", MsgBoxStyle.Information, "上書き保存確認")
+                If Not blnChanged Then MsgBox(strFileName & " を上書き保存しました.", MsgBoxStyle.Information, "上書き保存確認")
             End If
-            ' A cancelled save dialog still reaches this line, so the changed flag is cleared even
-            ' though nothing was written.
+            ' WriteFile clears the changed flag only once the file is written, so a cancelled
+            ' dialog or a failed write keeps it.
             CheckSaveFile = 0
-            blnChanged = False
         Else
             If vbRetun = MsgBoxResult.Cancel Then
                 CheckSaveFile = 0
@@ -248,14 +247,16 @@ L0:
             If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 strFileName = SaveFileDialog1.FileName
                 WriteFile()
+            Else
+                CheckSaveExcelAsCsv = 0
+                Exit Function
             End If
             ' Dir returns just the file name part when the file exists, so the title shows the
             ' name without its folder.
             Me.Text = "はいぱー値札作成 64 [" & Dir(strFileName) & "]"
             _StatusBar1_Panel2.Text = strFileName
             mnuSave.Enabled = True
-            blnChanged = False
-            blnBeExcel = False
+            ' WriteFile clears blnChanged and blnBeExcel once the file is written.
             CheckSaveExcelAsCsv = 0
             Exit Function
         ElseIf (vbRetun = MsgBoxResult.No) Then

@@ -28,11 +28,17 @@ Partial Friend Class frmMain
 
         ' Excel is started and the workbook opened before the Try, so a failure here skips this
         ' method's cleanup and is reported by the Catch in mnuReadExcel_Click, which also
-        ' re-enables the form.
+        ' re-enables the form. A workbook that fails to open still quits the started Excel.
         xls = CreateObject("Excel.Application")
         'Workbookを開く
         Dim xlsWork As Object, xlsSheet As Object
-        xlsWork = xls.Workbooks.Open(excelFileName)
+        Try
+            xlsWork = xls.Workbooks.Open(excelFileName)
+        Catch
+            xls.Quit()
+            NAR(xls)
+            Throw
+        End Try
         'Sheetを取得
         xlsSheet = xlsWork.Worksheets(1)
 

@@ -99,8 +99,8 @@ Partial Friend Class frmMain
             '非選択IDの場合、画面上クリア
             '0〜9
             With frmNefuda
-                ' A slot holding -1 is not written at all, so its labels keep whatever text
-                ' frmNefuda already had.
+                ' A slot holding -1 writes no labels (frmNefuda clears them when it closes), and
+                ' its counter is disabled so that no card is made of it.
                 If lngTargetList(0) = -1 Then
                 ElseIf lngTargetList(0) <> -1 Then
                     ' Columns 1, 2 and 3 hold the item number, name and price that every slot
@@ -149,6 +149,7 @@ Partial Friend Class frmMain
                 ' Slots 1 to 9 repeat slot 0's steps with their own labels, so a change to the
                 ' price rules has to be made in all ten blocks.
                 If lngTargetList(1) = -1 Then
+                    .NUDCCount_1.Enabled = False
                 ElseIf lngTargetList(1) <> -1 Then
                     .lblHinban_1.Text = Me.ListView1.Items(lngTargetList(1)).SubItems(1).Text
                     .lblName_1.Text = Me.ListView1.Items(lngTargetList(1)).SubItems(2).Text
@@ -171,6 +172,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(2) = -1 Then
+                    .NUDCCount_2.Enabled = False
                 ElseIf lngTargetList(2) <> -1 Then
                     .lblHinban_2.Text = Me.ListView1.Items(lngTargetList(2)).SubItems(1).Text
                     .lblName_2.Text = Me.ListView1.Items(lngTargetList(2)).SubItems(2).Text
@@ -193,6 +195,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(3) = -1 Then
+                    .NUDCCount_3.Enabled = False
                 ElseIf lngTargetList(3) <> -1 Then
                     .lblHinban_3.Text = Me.ListView1.Items(lngTargetList(3)).SubItems(1).Text
                     .lblName_3.Text = Me.ListView1.Items(lngTargetList(3)).SubItems(2).Text
@@ -215,6 +218,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(4) = -1 Then
+                    .NUDCCount_4.Enabled = False
                 ElseIf lngTargetList(4) <> -1 Then
                     .lblHinban_4.Text = Me.ListView1.Items(lngTargetList(4)).SubItems(1).Text
                     .lblName_4.Text = Me.ListView1.Items(lngTargetList(4)).SubItems(2).Text
@@ -240,6 +244,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(5) = -1 Then
+                    .NUDCCount_5.Enabled = False
                 ElseIf lngTargetList(5) <> -1 Then
                     .lblHinban_5.Text = Me.ListView1.Items(lngTargetList(5)).SubItems(1).Text
                     .lblName_5.Text = Me.ListView1.Items(lngTargetList(5)).SubItems(2).Text
@@ -263,6 +268,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(6) = -1 Then
+                    .NUDCCount_6.Enabled = False
                 ElseIf lngTargetList(6) <> -1 Then
                     .lblHinban_6.Text = Me.ListView1.Items(lngTargetList(6)).SubItems(1).Text
                     .lblName_6.Text = Me.ListView1.Items(lngTargetList(6)).SubItems(2).Text
@@ -286,6 +292,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(7) = -1 Then
+                    .NUDCCount_7.Enabled = False
                 ElseIf lngTargetList(7) <> -1 Then
                     .lblHinban_7.Text = Me.ListView1.Items(lngTargetList(7)).SubItems(1).Text
                     .lblName_7.Text = Me.ListView1.Items(lngTargetList(7)).SubItems(2).Text
@@ -309,6 +316,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(8) = -1 Then
+                    .NUDCCount_8.Enabled = False
                 ElseIf lngTargetList(8) <> -1 Then
                     .lblHinban_8.Text = Me.ListView1.Items(lngTargetList(8)).SubItems(1).Text
                     .lblName_8.Text = Me.ListView1.Items(lngTargetList(8)).SubItems(2).Text
@@ -332,6 +340,7 @@ Partial Friend Class frmMain
                 End If
 
                 If lngTargetList(9) = -1 Then
+                    .NUDCCount_9.Enabled = False
                 ElseIf lngTargetList(9) <> -1 Then
                     .lblHinban_9.Text = Me.ListView1.Items(lngTargetList(9)).SubItems(1).Text
                     .lblName_9.Text = Me.ListView1.Items(lngTargetList(9)).SubItems(2).Text

@@ -77,11 +77,11 @@ Partial Friend Class frmMain
             MsgBox("検索するデータがありません", MsgBoxStyle.Information, "はいぱー値札作成 64")
         Else
             Try
-                If ListView1.FocusedItem.Selected = False Then
+                If ListView1.FocusedItem Is Nothing OrElse ListView1.FocusedItem.Selected = False Then
                     lngFindCount = 0
                 Else
-                    ' The search starts from the focused row when it is selected, otherwise from
-                    ' the first row.
+                    ' The search starts from the focused row when it is selected, otherwise (or
+                    ' with no row focused) from the first row.
                     lngFindCount = ListView1.FocusedItem.Index
                 End If
                 ' The search dialog is modeless. This menu stays disabled after it opens, so a
@@ -512,6 +512,8 @@ Partial Friend Class frmMain
             lpDirectory = ""
 
             Ret = ShellExecute(hwnd, lpOperation, lpFile, lpParameters, lpDirectory, SW_SHOWNORMAL)
+            ' A value of 32 or less is ShellExecute's failure, such as a missing file.
+            If Ret <= 32 Then Throw New IO.FileNotFoundException(lpFile)
 
         Catch ex As Exception
             MsgBox("readme.txt が存在しないか" & vbCrLf & "もしくはシステム対応していません", MsgBoxStyle.Critical, "Readme.txtを開く")
@@ -533,8 +535,8 @@ Partial Friend Class frmMain
 
     Public Sub mnuSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSave.Click
         Call ClearTextBox()
+        ' WriteFile clears the changed flag once the file is written.
         Call WriteFile()
-        blnChanged = False
 
     End Sub
 
@@ -567,7 +569,6 @@ Partial Friend Class frmMain
 
             _StatusBar1_Panel2.Text = strFileName
             Me.mnuSave.Enabled = True
-            blnChanged = False
         End If
         Exit Sub
 ErrorHandler:
@@ -583,7 +584,7 @@ ErrorHandler:
 
         Try
             '        ShowHelp をコントロールで呼び出しているのは、フォームクラスのヘルプ用のメソッドには不具合がある可能性があるため。
-            Help.ShowHelp(ctl, ".\hpcmakerEx.chm")
+            Help.ShowHelp(ctl, IO.Path.Combine(My.Application.Info.DirectoryPath, "hpcmakerEx.chm"))
 
         Catch ex As Exception
             MsgBox("ヘルプファイル(hpcmaker.chm)が存在しないか" & vbCrLf & "もしくはシステムが HTMLヘルプに対応していません", MsgBoxStyle.Critical, "ヘルプファイルエラー")

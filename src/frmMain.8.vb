@@ -86,8 +86,8 @@ Partial Friend Class frmMain
 		
 		Hw = GetIniFile(MyIniPath, "JAN", "TH")
 		If Hw = "" Then Hw = "40"
-		' Heights of 14 or less fall back to 40.
-		If IsNumeric(Hw) And CShort(Hw) > 14 Then
+		' Heights of 14 or less, or text that is not a number, fall back to 40.
+		If IsNumeric(Hw) AndAlso CShort(Hw) > 14 Then
 			intJanImageHeight = CShort(Hw)
 		Else
 			intJanImageHeight = 40
@@ -393,7 +393,7 @@ Partial Friend Class frmMain
 		' Must stay after the CMake LG read, because it overrides bytCLogo when the file is
 		' missing.
 		Hw = GetIniFile(MyIniPath, "CLogo", "Name")
-		If Dir(Hw) <> "" Then
+		If Hw <> "" AndAlso Dir(Hw) <> "" Then
 			strCLogoName = Hw
 		Else
 			strCLogoName = ""
@@ -473,7 +473,7 @@ Partial Friend Class frmMain
 		Hw = GetIniFile(MyIniPath, "BR", "Path")
 		' Must stay after the BR Used read: when the browser file cannot be found, the browser
 		' choice is reset to 0.
-		If Dir(Hw) <> "" Then
+		If Hw <> "" AndAlso Dir(Hw) <> "" Then
 			strBrowserPath = Hw
 		Else
 			strBrowserPath = ""

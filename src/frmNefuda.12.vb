@@ -440,10 +440,12 @@ ErrorHandler:
             Image1.SizeMode = PictureBoxSizeMode.AutoSize
             ' Image.FromFile keeps the file open for the life of the Image. An unreadable or
             ' non-image file raises an error and goes to ErrorHandler.
+            If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
             Image1.Image = System.Drawing.Image.FromFile(tempCLogoName)
-            ' Setting Value fires ValueChanged. If the ratio box is checked and an earlier picture
-            ' is loaded, this may recompute the height from the old ratio, and the next line
-            ' overwrites it. A picture larger than a box's Maximum raises an error here.
+            ' Setting Value fires ValueChanged. With the ratio box checked, an earlier picture's
+            ' ratio would drive one box from the other, so it is set aside until both boxes hold
+            ' the new size. A picture larger than a box's Maximum raises an error here.
+            boolPicLoaded = False
             NUDLogoWidth.Value = CDec(Image1.Width)
             NUDLogoHeight.Value = CDec(Image1.Height)
             boolPicLoaded = True
@@ -473,6 +475,7 @@ ErrorHandler:
         ' Any failure drops the logo and disables every resize control. Setting 0 below needs both
         ' boxes' Minimum to allow 0, or this handler itself raises.
         Image1.SizeMode = PictureBoxSizeMode.Normal
+        If Image1.Image IsNot Nothing Then Image1.Image.Dispose()
         Image1.Image = Nothing
         NUDLogoWidth.Value = CDec(0)
         NUDLogoHeight.Value = CDec(0)
@@ -497,6 +500,7 @@ ErrorHandler:
         NUDLogoWidth.Value = CDec(0)
         NUDLogoHeight.Value = CDec(0)
         Image1.SizeMode = PictureBoxSizeMode.Normal
+        If Image1.Image IsNot Nothing Then Image1.Image.Dispose()
         Image1.Image = Nothing
         Frameリサイズ.Enabled = False
         NUDLogoWidth.Enabled = False
@@ -527,6 +531,7 @@ ErrorHandler:
         If Not IsNumeric(NUDLogoWidth.Value) Or Not IsNumeric(NUDLogoHeight.Value) Then
             MsgBox("画像のサイズの値が不正です.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "画像の拡大/縮小")
             Image1.SizeMode = PictureBoxSizeMode.Normal
+            If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
             Image1.Image = System.Drawing.Image.FromFile(tempCLogoName)
             NUDLogoWidth.Value = CDec(Image1.Width)
             NUDLogoHeight.Value = CDec(Image1.Height)
@@ -537,6 +542,7 @@ ErrorHandler:
         If NUDLogoHeight.Value < CDec(0) Or NUDLogoWidth.Value < CDec(0) Then
             MsgBox("画像のサイズの値が不正です.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "画像の拡大/縮小")
             Image1.SizeMode = PictureBoxSizeMode.Normal
+            If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
             Image1.Image = System.Drawing.Image.FromFile(tempCLogoName)
             NUDLogoWidth.Value = CDec(Image1.Width)
             NUDLogoHeight.Value = CDec(Image1.Height)
@@ -549,6 +555,7 @@ ErrorHandler:
         Image1.Height = CInt(NUDLogoHeight.Value)
         ' The picture is reloaded from tempCLogoName on every resize. An empty name after
         ' cmdCClear raises an error and goes to ErrorHandler.
+        If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
         Image1.Image = System.Drawing.Image.FromFile(tempCLogoName)
         Exit Sub
 ErrorHandler:

@@ -12,7 +12,8 @@ Partial Friend Class frmNefuda
                 CheckCZeikomi.Text = "(税込)表示"
                 FrameTax.Text = "(税込)表示"
                 CheckBoxCKakaku.Text = "税込価格"
-                CheckCHontai.Enabled = True
+                ' As in CheckBoxCKakaku_CheckedChanged, 本体 is offered only while the price shows.
+                CheckCHontai.Enabled = (CheckBoxCKakaku.CheckState = System.Windows.Forms.CheckState.Checked)
             Else '内税/非課税
                 bytCZeiKakaku = 0
                 CheckCZeikomi.Text = "(税別)表示"

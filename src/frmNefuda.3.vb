@@ -76,6 +76,7 @@ Partial Friend Class frmNefuda
 			' picture box's own size.
 			Image1.SizeMode = PictureBoxSizeMode.Normal
 			' Image.FromFile throws if strCLogoName is missing or is not a readable image.
+			If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
 			Image1.Image = Image.FromFile(strCLogoName)
 			' Setting a NumericUpDown value outside its Minimum and Maximum throws
 			' ArgumentOutOfRangeException.

@@ -15,6 +15,7 @@ Partial Friend Class frmNefuda
             MsgBox("画像のサイズの値が不正です.", MsgBoxStyle.Critical, "画像の拡大/縮小")
             '縮小率を元の値に戻す
             Image1.SizeMode = PictureBoxSizeMode.Normal
+            If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
             Image1.Image = Image.FromFile(tempCLogoName)
             NUDLogoWidth.Value = Image1.Width
             NUDLogoHeight.Value = Image1.Height
@@ -166,6 +167,7 @@ ErrorHandler:
             Image1.SizeMode = PictureBoxSizeMode.StretchImage
             Image1.Width = lngCLogoWidth
             Image1.Height = lngCLogoHeight
+            If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
             Image1.Image = Image.FromFile(strCLogoName)
             ' tempCLogoName keeps the path so that a bad size entry can reload the same image
             ' later.
@@ -174,6 +176,7 @@ ErrorHandler:
             boolPicLoaded = True
         Else
             Image1.SizeMode = PictureBoxSizeMode.Normal
+            If Image1.Image IsNot Nothing Then Image1.Image.Dispose()
             Image1.Image = Nothing
             NUDLogoHeight.Value = 0
             NUDLogoWidth.Value = 0
@@ -383,6 +386,7 @@ ErrorHandler:
         Check比率.Enabled = False
         cmdResize.Enabled = False
         Image1.SizeMode = PictureBoxSizeMode.Normal
+        If Image1.Image IsNot Nothing Then Image1.Image.Dispose()
         Image1.Image = Nothing
         cmbYMark.Text = "\ マーク"
         CheckCZeikomi.CheckState = System.Windows.Forms.CheckState.Checked
@@ -505,6 +509,7 @@ ErrorHandler:
         Check比率.Enabled = False
         cmdResize.Enabled = False
         Image1.SizeMode = PictureBoxSizeMode.Normal
+        If Image1.Image IsNot Nothing Then Image1.Image.Dispose()
         Image1.Image = Nothing
         cmbYMark.Text = "\ マーク"
         CheckCZeikomi.CheckState = System.Windows.Forms.CheckState.Checked

@@ -246,10 +246,10 @@ Partial Friend Class frmNefuda
         ' Int(25/12)=2, so f runs 0..2 and makes three tables. When the count is an exact
         ' multiple, the last table gets no rows because of the stop below.
         For f = 0 To CInt(Int(lngCount / (intCBunkatuW * intCBunkatuH)))
-            ' Only full pages carry page-break-after. The trailing partial page uses nobreak, so
-            ' no blank sheet follows it. For 25 tags, pages 1 and 2 break and page 3 holds one
-            ' tag.
-            If (((f + 1) * (intCBunkatuH * intCBunkatuW)) <= lngCount) Then
+            ' Only full pages that more tags follow carry page-break-after. The last page uses
+            ' nobreak, so no blank sheet follows it. For 25 tags, pages 1 and 2 break and page 3
+            ' holds one tag; for 24, page 1 breaks and page 2 is the last.
+            If (((f + 1) * (intCBunkatuH * intCBunkatuW)) < lngCount) Then
                 strSTempHtml(y) = "<table class=""pagebreak"" cellspacing=""0"">"
                 y = y + 1
             Else

@@ -229,9 +229,11 @@ Partial Friend Class frmNefuda
 				Image1.SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
 				Image1.Width = CInt(NUDLogoWidth.Value)
 				Image1.Height = CInt(NUDLogoHeight.Value)
+				If Image1.Image IsNot Nothing Then Image1.Image.Dispose() : Image1.Image = Nothing
 				Image1.Image = System.Drawing.Image.FromFile(tempCLogoName)
 			Else
 				Image1.SizeMode = Windows.Forms.PictureBoxSizeMode.Normal
+				If Image1.Image IsNot Nothing Then Image1.Image.Dispose()
 				Image1.Image = Nothing
 			End If
 		Else
@@ -241,6 +243,7 @@ Partial Friend Class frmNefuda
 			cmbCLogoAlign.Text = "中央"
 			NUDLogoWidth.Value = 0
 			NUDLogoHeight.Value = 0
+			If Image1.Image IsNot Nothing Then Image1.Image.Dispose()
 			Image1.Image = Nothing
 		End If
 		

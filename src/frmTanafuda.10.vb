@@ -231,9 +231,8 @@ Partial Class frmTanafuda
                                             End If
                                     End Select
 
-                                ' In the tax-excluded mode the entered text is not checked with
-                                ' IsNumeric. Text that CInt cannot convert, or a value outside the
-                                ' Integer range, ends in the Catch block.
+                                ' In the tax-excluded mode a price that is not a number counts as 0,
+                                ' as above. A value outside the Integer range ends in the Catch block.
                                 Case 0
                                     Select Case bytIndicate
                                         Case 0
@@ -242,7 +241,11 @@ Partial Class frmTanafuda
 
                                         Case 1
                                             '本体価格
-                                            strKakaku(j) = VB6.Format(Int(CInt(.Items(i).SubItems(3).Text) / (1 + curTax) + 0.99), "#,##0")
+                                            If IsNumeric(.Items(i).SubItems(3).Text) Then
+                                                strKakaku(j) = VB6.Format(Int(CInt(.Items(i).SubItems(3).Text) / (1 + curTax) + 0.99), "#,##0")
+                                            Else
+                                                strKakaku(j) = "0"
+                                            End If
                                     End Select
 
                                     Select Case bytTaxStyle2            '税抜価格の時
@@ -267,7 +270,7 @@ Partial Class frmTanafuda
                                                             ' The tax is the entered tax-included price minus
                                                             ' the stored base. CInt reads the formatted base
                                                             ' text, for example "1,000".
-                                                            strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(CInt(strKakaku(j)) - Int(CInt(strKakaku(j)) / (1 + curTax) + 0.99), "#,##0") & "円"
+                                                            strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(CInt(.Items(i).SubItems(3).Text) - CInt(strKakaku(j)), "#,##0") & "円"
                                                     End Select
 
                                                 Else
@@ -292,7 +295,7 @@ Partial Class frmTanafuda
                                                                 strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(Int(CInt(.Items(i).SubItems(3).Text) * curTax + 0.99), "#,##0")
                                                             End If
                                                         Case 1
-                                                            strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(CInt(strKakaku(j)) - Int(CInt(strKakaku(j)) / (1 + curTax) + 0.99), "#,##0")
+                                                            strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(CInt(.Items(i).SubItems(3).Text) - CInt(strKakaku(j)), "#,##0")
                                                     End Select
 
                                                 Else
@@ -525,7 +528,11 @@ Partial Class frmTanafuda
 
                                     Case 1
                                         '本体価格
-                                        strKakaku(j) = VB6.Format(Int(CInt(.Items(i).SubItems(3).Text) / (1 + curTax) + 0.99), "#,##0")
+                                        If IsNumeric(.Items(i).SubItems(3).Text) Then
+                                            strKakaku(j) = VB6.Format(Int(CInt(.Items(i).SubItems(3).Text) / (1 + curTax) + 0.99), "#,##0")
+                                        Else
+                                            strKakaku(j) = "0"
+                                        End If
                                 End Select
 
                                 Select Case bytTaxStyle2            '税抜価格の時
@@ -547,7 +554,7 @@ Partial Class frmTanafuda
                                                             strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt(.Items(i).SubItems(3).Text) * curTax + 0.99), "#,##0") & "円"
                                                         End If
                                                     Case 1
-                                                        strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(CInt(strKakaku(j)) - Int(CInt(strKakaku(j)) / (1 + curTax) + 0.99), "#,##0") & "円"
+                                                        strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(CInt(.Items(i).SubItems(3).Text) - CInt(strKakaku(j)), "#,##0") & "円"
                                                 End Select
 
                                             Else
@@ -569,7 +576,7 @@ Partial Class frmTanafuda
                                                             strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(Int(CInt(.Items(i).SubItems(3).Text) * curTax + 0.99), "#,##0")
                                                         End If
                                                     Case 1
-                                                        strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(CInt(strKakaku(j)) - Int(CInt(strKakaku(j)) / (1 + curTax) + 0.99), "#,##0")
+                                                        strZeihyouji(j) = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(CInt(.Items(i).SubItems(3).Text) - CInt(strKakaku(j)), "#,##0")
                                                 End Select
 
                                             Else

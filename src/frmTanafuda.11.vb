@@ -234,13 +234,13 @@ Partial Friend Class frmTanafuda
 
             Dim i3, i4 As Integer
             ' One table is emitted per printed page of intBunkatsuW × intBunkatsuH cards. Full
-            ' pages get class pagebreak, so a page break follows them, and the last partial page
-            ' gets nobreak. Example: 25 items on a 3×4 grid (12 per page) makes pages 0 and 1
-            ' pagebreak (12 and 24 are ≤ 25) and page 2 nobreak. When the count is an exact
-            ' multiple, for example 24 items, the final pass still runs and writes an empty
-            ' nobreak table.
+            ' pages that more cards follow get class pagebreak, so a page break follows them, and
+            ' the last page gets nobreak. Example: 25 items on a 3×4 grid (12 per page) makes
+            ' pages 0 and 1 pagebreak (12 and 24 are < 25) and page 2 nobreak. When the count is
+            ' an exact multiple, for example 24 items, page 1 is nobreak and the final pass
+            ' still runs and writes an empty nobreak table.
             For i3 = 0 To CInt(Int(lngCount / (mdlCapricorn.intBunkatsuW * mdlCapricorn.intBunkatsuH)))
-                If ((i3 + 1) * (mdlCapricorn.intBunkatsuH * mdlCapricorn.intBunkatsuW) <= lngCount) Then
+                If ((i3 + 1) * (mdlCapricorn.intBunkatsuH * mdlCapricorn.intBunkatsuW) < lngCount) Then
                     strData(bytWriteNum) = "<table class=""pagebreak"" cellspacing=""0"">"
                     bytWriteNum += 1
                 Else
@@ -368,7 +368,7 @@ Partial Friend Class frmTanafuda
                         ' can also run before the page is finished.
                         System.Windows.Forms.Application.DoEvents()
                     Next bytWriteNum
-                    bytWriteNum += 1
+                    ' Next has already moved bytWriteNum to the slot after the row's last cell.
                     strData(bytWriteNum) = "</tr>"
                     bytWriteNum += 1
                 Next i4
@@ -605,6 +605,11 @@ Partial Friend Class frmTanafuda
             NUDCardWidth.Enabled = True
         Else
             NUDCardWidth.Enabled = False
+        End If
+
+        If strDesignName <> "" Then
+            blnDChanged = True
+            mnuDsgnSave.Enabled = True
         End If
     End Sub
 

@@ -254,6 +254,7 @@ Partial Friend Class frmTanafuda
                     End If
 
                 Case Else
+                    cmdLogoName.Enabled = False
                     Frameリサイズ.Enabled = False
                     NUDLogoWidth.Enabled = False
                     NUDLogoHeight.Enabled = False
@@ -296,8 +297,12 @@ Partial Friend Class frmTanafuda
                 lblLogoName.Text = SetLogoString(tempLogoName)
                 '縮小、拡大の処理
                 ImageLogo.SizeMode = PictureBoxSizeMode.AutoSize
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(tempLogoName)
                 '画像をロードした
+                ' Until both size boxes hold the new image size, the previous logo's ratio must
+                ' not drive one box from the other.
+                boolPicLoaded = False
                 NUDLogoWidth.Value = ImageLogo.Width
                 NUDLogoHeight.Value = ImageLogo.Height
                 ' boolPicLoaded and SetComp come after both size boxes hold the new image size.
@@ -330,6 +335,7 @@ Partial Friend Class frmTanafuda
             ' picture, the size boxes and the resize controls. No half-loaded logo stays on
             ' screen.
             ImageLogo.SizeMode = PictureBoxSizeMode.Normal
+            If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose()
             ImageLogo.Image = Nothing
             ' Option Strict Off lets the string "0" convert to the box's Decimal value. The same
             ' holds in cmdLogoClear_Click_1.
@@ -356,6 +362,7 @@ Partial Friend Class frmTanafuda
         NUDLogoWidth.Value = "0"
         NUDLogoHeight.Value = "0"
         ImageLogo.SizeMode = PictureBoxSizeMode.Normal
+        If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose()
         ImageLogo.Image = Nothing
         Frameリサイズ.Enabled = False
         NUDLogoWidth.Enabled = False
@@ -535,6 +542,7 @@ Partial Friend Class frmTanafuda
                 ImageLogo.SizeMode = PictureBoxSizeMode.Normal
                 ' If the size is rejected, the logo is reloaded from tempLogoName and the size
                 ' boxes are reset from the picture box.
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(tempLogoName)
                 NUDLogoWidth.Value = ImageLogo.Width
                 NUDLogoHeight.Value = ImageLogo.Height
@@ -542,6 +550,7 @@ Partial Friend Class frmTanafuda
             ElseIf NUDLogoHeight.Value < 0 Or NUDLogoWidth.Value < 0 Then
                 MsgBox("画像のサイズの値が不正です.", MsgBoxStyle.Critical, "画像の拡大/縮小")
                 ImageLogo.SizeMode = PictureBoxSizeMode.Normal
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(tempLogoName)
                 NUDLogoWidth.Value = ImageLogo.Width
                 NUDLogoHeight.Value = ImageLogo.Height
@@ -552,6 +561,7 @@ Partial Friend Class frmTanafuda
                 ImageLogo.SizeMode = PictureBoxSizeMode.StretchImage
                 ImageLogo.Width = CInt(NUDLogoWidth.Value)
                 ImageLogo.Height = CInt(NUDLogoHeight.Value)
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(tempLogoName)
                 Exit Sub
             End If

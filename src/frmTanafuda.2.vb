@@ -75,6 +75,7 @@ Partial Friend Class frmTanafuda
                 tempLogoName = OpenFileDialog1.FileName
                 lblLogoName.Text = SetLogoString(tempLogoName)
                 ImageLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(tempLogoName)
                 ' NumericUpDown throws if a value is outside its Minimum..Maximum. That lands in
                 ' the Catch below, which clears the logo.
@@ -93,6 +94,7 @@ Partial Friend Class frmTanafuda
             MsgBox("エラーが発生しました(frmTanafuda.cmdLogoName)" & vbCrLf _
              & "エラー番号: " & Str(Err.Number) & vbCrLf & "内容: " & Err.Description, MsgBoxStyle.Critical, "エラー情報")
             ImageLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+            If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose()
             ImageLogo.Image = Nothing
             ' With Option Strict Off, the string "0" is converted to the Decimal 0.
             NUDLogoWidth.Value = "0"
@@ -120,6 +122,7 @@ Partial Friend Class frmTanafuda
             If IsNumeric(NUDLogoWidth.Value) = False Or IsNumeric(NUDLogoHeight.Value) = False Then
                 MsgBox("画像のサイズの値が不正です.", MsgBoxStyle.Critical, "画像の拡大/縮小")
                 ImageLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(tempLogoName)
                 NUDLogoWidth.Value = ImageLogo.Width
                 NUDLogoHeight.Value = ImageLogo.Height
@@ -130,6 +133,7 @@ Partial Friend Class frmTanafuda
             If NUDLogoHeight.Value < 0 Or NUDLogoWidth.Value < 0 Then
                 MsgBox("画像のサイズの値が不正です.", MsgBoxStyle.Critical, "画像の拡大/縮小")
                 ImageLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(tempLogoName)
                 NUDLogoWidth.Value = ImageLogo.Width
                 NUDLogoHeight.Value = ImageLogo.Height
@@ -231,12 +235,14 @@ Partial Friend Class frmTanafuda
                 ImageLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
                 ImageLogo.Width = lngLogoWidth
                 ImageLogo.Height = lngLogoHeight
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose() : ImageLogo.Image = Nothing
                 ImageLogo.Image = System.Drawing.Image.FromFile(strLogoName)
                 tempLogoName = strLogoName
                 Call SetComp()
                 boolPicLoaded = True
             Else
                 ImageLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+                If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose()
                 ImageLogo.Image = Nothing
                 NUDLogoHeight.Value = 0
                 NUDLogoWidth.Value = 0

@@ -77,10 +77,12 @@ Partial Class frmTanafuda
                 .ShowReadOnly = False
             End With
             If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                ' The name is assigned before ReadDesign is called. If reading fails, the Catch
-                ' reports it, but strDesignName already points at the new file.
+                ' The name is assigned before ReadDesign is called. If reading fails, ReadDesign
+                ' reports it and drops the name, so that Save can't write what was half read over
+                ' that file.
                 strDesignName = OpenFileDialog1.FileName
                 ReadDesign()
+                If strDesignName = "" Then Exit Sub
                 ' Dir reduces the full path to its file name, so only the name appears in the
                 ' title bar.
                 Me.Text = "棚札作成ツール [" & Dir(strDesignName) & "]"
@@ -436,6 +438,7 @@ Partial Class frmTanafuda
             NUDLogoWidth.Value = "0"
             NUDLogoHeight.Value = "0"
             Check比率.CheckState = CheckState.Unchecked
+            If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose()
             ImageLogo.Image = Nothing
             cmbBorderStyle.Text = "(枠飾りなし)"
             NUDBorderWidth.Value = "0"

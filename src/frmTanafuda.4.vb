@@ -94,6 +94,7 @@ Partial Friend Class frmTanafuda
             NUDLogoWidth.Value = "0"
             NUDLogoHeight.Value = "0"
             Check比率.CheckState = CheckState.Unchecked
+            If ImageLogo.Image IsNot Nothing Then ImageLogo.Image.Dispose()
             ImageLogo.Image = Nothing
 
             cmbBorderStyle.Text = "(枠飾りなし)"

@@ -240,8 +240,10 @@ Partial Friend Class frmTanafuda
                     Me.ImageLogo.SizeMode = PictureBoxSizeMode.StretchImage
                     Me.ImageLogo.Width = NUDLogoWidth.Value
                     Me.ImageLogo.Height = NUDLogoHeight.Value
+                    If Me.ImageLogo.Image IsNot Nothing Then Me.ImageLogo.Image.Dispose() : Me.ImageLogo.Image = Nothing
                     Me.ImageLogo.Image = Image.FromFile(tempLogoName)
                 Else
+                    If Me.ImageLogo.Image IsNot Nothing Then Me.ImageLogo.Image.Dispose()
                     Me.ImageLogo.Image = Nothing
                 End If
             Else
@@ -251,6 +253,7 @@ Partial Friend Class frmTanafuda
                 cmbLogoAlign.Text = "中央"
                 NUDLogoWidth.Value = "0"
                 NUDLogoHeight.Value = "0"
+                If Me.ImageLogo.Image IsNot Nothing Then Me.ImageLogo.Image.Dispose()
                 Me.ImageLogo.Image = Nothing
             End If
 
@@ -380,11 +383,14 @@ Partial Friend Class frmTanafuda
 
         Catch exx As System.Exception
             ' Err holds the caught exception's number and description. Str adds a leading space
-            ' for non-negative numbers. Controls set before the failure keep their new values.
+            ' for non-negative numbers. Controls set before the failure keep their new values,
+            ' and the design is left unnamed, as after a standard design is chosen.
             MsgBox("エラーが発生しました(frmTanafuda.ReadDesign)" & ControlChars.CrLf _
                 & "エラー番号: " & Str(Err.Number) & ControlChars.CrLf _
                 & "内容: " & Err.Description, MsgBoxStyle.Critical, "エラー情報")
             Err.Clear()
+            strDesignName = ""
+            Me.Text = "棚札作成ツール"
         End Try
 
     End Sub

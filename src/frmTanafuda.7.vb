@@ -345,11 +345,11 @@ Partial Friend Class frmTanafuda
 				' copy. This drops it from the design, not only from this screen.
 				strLogoName = ""
 				tempLogoName = ""
-                ' Logo size is set again because the failure can come before it was applied. Exit
-                ' Sub then skips every step after the failing one, so later controls such as the
-                ' JAN height keep their designer values.
+                ' Logo size is set again because the failure can come before it was applied, and
+                ' so is the JAN height, the one step after it, before Exit Sub.
                 NUDLogoWidth.Value = lngLogoWidth
                 NUDLogoHeight.Value = lngLogoHeight
+                cmbJanImageHeight.Text = CStr(intJanImageHeight)
                 Exit Sub
 		End Select
 		' For any other error the remaining steps are also skipped. Controls not yet filled keep

@@ -134,7 +134,8 @@ Partial Friend Class frmTanafuda
 							strPrice = VB6.Format(("2350"), "#,##0")
 						Case 1 'Hon
 							' Treats the sample as tax-inclusive and shows the rounded-up body
-							' price, e.g. 2137 at 10%.
+							' price, e.g. 2137 at 10%. The tax below is the sample less that
+							' price, 213.
 							strPrice = VB6.Format((Int(CInt("2350") / (1 + curTax) + 0.99)), "#,##0")
 					End Select
 					' The first checked radio button wins. If none is checked, the tax text stays
@@ -154,7 +155,7 @@ Partial Friend Class frmTanafuda
 									strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt("2350") * curTax + 0.99), "#,##0") & "円"
 								End If
 							Case 1 'Hon
-								strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(CInt(strPrice) - Int(CInt(strPrice) / (1 + curTax) + 0.99), "#,##0") & "円"
+								strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(CInt("2350") - CInt(strPrice), "#,##0") & "円"
 						End Select
 					ElseIf RadioButton2.Checked = True Then
 						Select Case bytIndicate
@@ -169,7 +170,7 @@ Partial Friend Class frmTanafuda
 									strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(Int(CInt("2350") * curTax + 0.99), "#,##0")
 								End If
 							Case 1 'Hon
-								strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(CInt(strPrice) - Int(CInt(strPrice) / (1 + curTax) + 0.99), "#,##0")
+								strZeikomi = "＋消費税 " & Format(curTax * 100, "###,###,##0.##") & "% \" & VB6.Format(CInt("2350") - CInt(strPrice), "#,##0")
 						End Select
 					ElseIf RadioButton4.Checked = True Then
 						Select Case bytIndicate

@@ -57,6 +57,8 @@ Namespace Win32
         ''' started, as on Windows; 2 that the file is missing.</summary>
         Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
             If File.Exists(FilePath(lpFile)) Then lpFile = FilePath(lpFile)
+            ' The opener is started whatever it is handed, so a missing file (not a URL) is told here.
+            If Environment.OSVersion.Platform = PlatformID.Unix AndAlso Not lpFile.Contains(":") AndAlso Not File.Exists(lpFile) Then Return 2
             Try
                 Dim info As New ProcessStartInfo(lpFile, If(lpParameters, "")) With {.UseShellExecute = True}
                 ' Mono starts only programs itself; a document or URL goes to the desktop's opener.

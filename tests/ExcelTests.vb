@@ -21,6 +21,15 @@ Public Class ExcelTests
 
         ' 「Excelファイルのインポート」: the notice is accepted and the file named in the dialog.
         Dim form As frmMain = Driver.StartMain()
+        ' A list saved first, so that the window has a file of its own when the workbook comes in.
+        Using Driver.Watch(Sub(f)
+                               If f.Text = form.SaveFileDialog1.Title Then
+                                   f.ActiveControl.Text = Path.Combine(strMyDocPath, "前.csv")
+                                   f.AcceptButton.PerformClick()
+                               End If
+                           End Sub)
+            form.mnuSaveAs_Click(Nothing, EventArgs.Empty)
+        End Using
         Using Driver.Watch(Sub(f)
                                If TypeOf f Is dlgExcelInfo Then CType(f, dlgExcelInfo).OK_Button.PerformClick()
                                If f.Text = "エラー情報" Then f.Close()
@@ -39,6 +48,23 @@ Public Class ExcelTests
             New String() {"3", "3", "ぶどう", "1,000", "", ""}}, rows)
         Assert.Equal("はいぱー値札作成 64 [" & Path.GetFileName(file) & "]", form.Text)
         Assert.True(form.Enabled)
+
+        ' 開く asks first to keep the workbook as CSV: answered Yes, then the file dialog cancelled,
+        ' the workbook stays unsaved (the next 開く asks again) and the window keeps its title.
+        Dim asked As Integer = 0
+        Using Driver.Watch(Sub(f)
+                               If f.Text = form.SaveFileDialog1.Title OrElse f.Text = form.OpenFileDialog1.Title Then
+                                   f.Close()
+                               ElseIf f.Modal Then
+                                   asked += 1
+                                   Driver.Press(f, If(asked = 1, "Yes", "Cancel"))
+                               End If
+                           End Sub)
+            form.mnuOpen_Click(Nothing, EventArgs.Empty)
+            form.mnuOpen_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal(2, asked)
+        Assert.Equal("はいぱー値札作成 64 [" & Path.GetFileName(file) & "]", form.Text)
     End Sub
 
 End Class

@@ -88,4 +88,78 @@ Public Class MainTests
         Assert.Equal({"B-2", "C-4"}, Driver.Rows(main).Select(Function(r) r(1)).ToArray())
     End Sub
 
+    ' 検索 on a list where no row has the focus: the dialog opens, and closing it gives the menu
+    ' item back.
+    <Fact>
+    Public Sub SearchOpensAndClosesWithNoRowFocused()
+        Dim main As frmMain = Driver.StartMain()
+        OpenFruit(main)
+        main.ListView1.FocusedItem.Focused = False
+        Assert.Null(main.ListView1.FocusedItem)
+        Dim boxes As New List(Of String)
+        Using Driver.Watch(Sub(f) If f.Modal Then boxes.Add(f.Text) : f.Close())
+            main.mnuFind_Click(Nothing, EventArgs.Empty)
+            Assert.True(HpcMakerCm.My.MyProject.Forms.dlgSearch.Visible)
+            HpcMakerCm.My.MyProject.Forms.dlgSearch.Close()
+            Application.DoEvents()
+        End Using
+        Assert.Empty(boxes)
+        Assert.True(main.mnuFind.Enabled)
+    End Sub
+
+    ' A changed list stays changed until its file is written: 新規 answered 保存 with the file
+    ' dialog then cancelled, and 上書き保存 to a folder that is gone, both keep the change.
+    <Fact>
+    Public Sub AChangeStaysUnsavedUntilTheFileIsWritten()
+        Dim main As frmMain = Driver.StartMain()
+        Dim folder As String = Path.Combine(strMyDocPath, "棚")
+        Directory.CreateDirectory(folder)
+        bytIndicate = 0
+        main.txt品番.Text = "Z-9" : main.txt商品名.Text = "緑茶" : main.txt本体価格.Text = "120" : main.txtBarCode.Text = ""
+        main.mnuPutData_Click(Nothing, EventArgs.Empty)
+        Dim boxes As New List(Of String)
+        Dim cancel As Boolean = True
+        Using Driver.Watch(Sub(f)
+                               If f.Text = main.SaveFileDialog1.Title AndAlso cancel Then
+                                   f.Close()
+                               ElseIf f.Text = main.SaveFileDialog1.Title Then
+                                   f.ActiveControl.Text = Path.Combine(folder, "お茶.csv")
+                                   f.AcceptButton.PerformClick()
+                               ElseIf f.Modal Then
+                                   boxes.Add(f.Text)
+                                   Driver.Press(f, "Yes")
+                               End If
+                           End Sub)
+            main.mnuNew_Click(Nothing, EventArgs.Empty)
+            Assert.Equal({"変更保存の確認"}, boxes.ToArray())
+            Assert.True(blnChanged)
+            Assert.Equal(1, main.ListView1.Items.Count)
+
+            cancel = False
+            main.mnuSaveAs_Click(Nothing, EventArgs.Empty)
+            Directory.Delete(folder, True)
+            main.ListView1.Items(0).Selected = True : main.ListView1.Items(0).Focused = True
+            main.txt本体価格.Text = "150"
+            main.mnuPutData_Click(Nothing, EventArgs.Empty)
+            Assert.True(blnChanged)
+            main.mnuSave_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.True(blnChanged)
+    End Sub
+
+    ' A JAN height in the settings that is not a number falls back to 40, and the settings after
+    ' it are still read.
+    <Fact>
+    Public Sub ASettingThatIsNotANumberLeavesTheNextOnesRead()
+        Driver.StartMain()
+        SetIniFile(MyIniPath, "JAN", "TH", "高い")
+        SetIniFile(MyIniPath, "JAN", "CH", "33")
+        Dim boxes As New List(Of String)
+        Using Driver.Watch(Sub(f) If f.Modal AndAlso TypeOf f IsNot dlgInfo Then boxes.Add(f.Text) : f.Close())
+            Driver.StartMain(fresh:=False)
+        End Using
+        Assert.Empty(boxes)
+        Assert.Equal({40S, 33S}, {intJanImageHeight, intCJanImageHeight})
+    End Sub
+
 End Class

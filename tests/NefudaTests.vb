@@ -149,4 +149,29 @@ Public Class NefudaTests
         Assert.Equal(300, Regex.Matches(File.ReadAllText(Path.Combine(strAppDataPath, "ctemp.html")), "りんごジュース").Count)
     End Sub
 
+    ' Opened again for fewer checked items, the sheet offers no counter for the items left out.
+    <Fact>
+    Public Sub ASecondOpeningForFewerItemsShutsTheirCounters()
+        Driver.StartMain()
+        Dim main As frmMain = HpcMakerCm.My.MyProject.Forms.frmMain
+        Dim form As frmNefuda = HpcMakerCm.My.MyProject.Forms.frmNefuda
+        main.ListView1.Items.Clear()
+        main.ListView1.Items.Add(New ListViewItem({"1", "A-001", "りんご", "198", "", ""})).Checked = True
+        main.ListView1.Items.Add(New ListViewItem({"2", "B-002", "みかん", "298", "", ""})).Checked = True
+        Dim slot As New List(Of Object)
+        For Each both As Boolean In {True, False}
+            main.ListView1.Items(1).Checked = both
+            Dim clicker As New Timer With {.Interval = 200}
+            AddHandler clicker.Tick, Sub()
+                                        clicker.Stop()
+                                        slot.Add(form.NUDCCount_1.Enabled) : slot.Add(form.lblHinban_1.Text) : slot.Add(form.NUDCCount_1.Value)
+                                        If both Then form.NUDCCount_1.Value = 2
+                                        form.cmdQuit.PerformClick()
+                                    End Sub
+            clicker.Start()
+            main.mnuCyoufu_Click(Nothing, EventArgs.Empty)
+        Next
+        Assert.Equal(New Object() {True, "B-002", 0D, False, "", 0D}, slot.ToArray())
+    End Sub
+
 End Class

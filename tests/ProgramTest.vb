@@ -69,6 +69,13 @@ Friend Module Driver
         Return main.ListView1.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()).ToArray()
     End Function
 
+    ' Presses the message box's button of that text ("Yes", "No", "Cancel" as Mono writes them),
+    ' or closes a box that has none.
+    Sub Press(ByVal f As Form, ByVal text As String)
+        Dim b As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = text)
+        If b Is Nothing Then f.Close() Else b.PerformClick()
+    End Sub
+
     ' A private part of Mono's file dialog: "form", "fileNameComboBox" or "openSaveButton".
     Function DialogField(ByVal d As FileDialog, ByVal name As String) As Object
         Return GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d)

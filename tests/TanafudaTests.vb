@@ -107,4 +107,124 @@ Public Class TanafudaTests
         Assert.Equal(New Object() {True, 40D, 20D}, loaded)
     End Sub
 
+    ' frmTanafuda opened from frmMain's menu on the given rows; act runs on it, then it closes.
+    ' Message boxes are closed (a question answered No); file dialogs are left to act.
+    Private Sub WithTags(ByVal rows As IEnumerable(Of String()), ByVal act As Action(Of frmTanafuda))
+        Dim forms = HpcMakerCm.My.MyProject.Forms
+        Driver.StartMain()
+        forms.frmMain.ListView1.Items.Clear()
+        For Each row As String() In rows
+            forms.frmMain.ListView1.Items.Add(New ListViewItem(row))
+        Next
+        Dim t As frmTanafuda = forms.frmTanafuda
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If f Is t OrElse f Is forms.frmMain OrElse f Is DialogField(t.OpenFileDialog1, "form") OrElse f Is DialogField(t.SaveFileDialog1, "form") OrElse Not f.Modal Then Continue For
+                                        Driver.Press(f, "No")
+                                    Next
+                                End Sub
+        Dim clicker As New Timer With {.Interval = 200}
+        AddHandler clicker.Tick, Sub()
+                                     clicker.Stop()
+                                     Try
+                                         act(t)
+                                     Finally
+                                         t.Close()
+                                     End Try
+                                 End Sub
+        closer.Start()
+        clicker.Start()
+        forms.frmMain.mnuTanafuda_Click(Nothing, EventArgs.Empty)
+        closer.Stop()
+    End Sub
+
+    ' Shown tax-excluded (税抜) from the list's tax-included prices, the tax is the price less its
+    ' body price: 110 at 10% is 100 + 10, on the tags of unchecked and checked rows, and the
+    ' preview's sample 2,350 is 2,137 + 213; with either mark, 円 or \.
+    <Fact>
+    Public Sub TheTaxOfATaxIncludedPriceIsThePriceLessItsBody()
+        Dim pages As New List(Of String)
+        WithTags({({"1", "A-1", "りんご", "110", "", ""})},
+                 Sub(t)
+                     curTax = 0.1 : bytIndicate = 1 : bytKirisute = 0
+                     t.ComboBox税込.SelectedIndex = 0
+                     For Each checkedRow As Boolean In {False, True}
+                         HpcMakerCm.My.MyProject.Forms.frmMain.ListView1.Items(0).Checked = checkedRow
+                         For Each mark As RadioButton In {t.RadioButton1, t.RadioButton2}
+                             mark.Checked = True
+                             t.cmd作成.PerformClick()
+                             pages.Add(File.ReadAllText(Path.Combine(strAppDataPath, "temp.html"), Text.Encoding.Default))
+                         Next
+                     Next
+                     For Each mark As RadioButton In {t.RadioButton1, t.RadioButton2}
+                         mark.Checked = True
+                         t.TabControl1.SelectedIndex = 0
+                         t.TabControl1.SelectedIndex = 6
+                         pages.Add(File.ReadAllText(Path.Combine(strAppDataPath, "tempprev.html"), Text.Encoding.Default))
+                     Next
+                 End Sub)
+        Assert.Equal(6, pages.Count)
+        For Each i As Integer In {0, 2}
+            Assert.Contains("＋消費税 10% 10円", pages(i))
+            Assert.Contains("＋消費税 10% \10<", pages(i + 1))
+        Next
+        Assert.Contains("＋消費税 10% 213円", pages(4))
+        Assert.Contains("＋消費税 10% \213", pages(5))
+    End Sub
+
+    ' One card a page: each of 300 items gets its card.
+    <Fact>
+    Public Sub OneCardAPageWritesEveryCard()
+        WithTags(Enumerable.Range(1, 300).Select(Function(n) New String() {CStr(n), "A-" & n, "りんご", "100", "", ""}),
+                 Sub(t)
+                     t.cmbCountW.Text = "1" : t.cmbCountH.Text = "1"
+                     t.cmd作成.PerformClick()
+                 End Sub)
+        Assert.Equal(300, File.ReadAllText(Path.Combine(strAppDataPath, "temp.html"), Text.Encoding.Default).Split({"りんご"}, StringSplitOptions.None).Length - 1)
+    End Sub
+
+    ' A design file that doesn't load leaves the design unnamed, so no later change can be saved
+    ' over that file.
+    <Fact>
+    Public Sub ADesignThatDoesNotLoadCanNotBeSavedOverItsFile()
+        Dim hdn As String = Path.Combine(strMyDocPath, "壊れた.hdn")
+        Dim state As Object() = Nothing
+        WithTags({({"1", "A-1", "りんご", "110", "", ""})},
+                 Sub(t)
+                     File.WriteAllText(hdn, "")
+                     Using Driver.AnswerOnce(t.OpenFileDialog1, "壊れた.hdn", HpcMakerCm.My.MyProject.Forms.frmMain, t)
+                         t.mnuDsgnOpen_Click(Nothing, EventArgs.Empty)
+                     End Using
+                     t.NUDCardWidth.Value = 70
+                     t.mnuOperate_Click(Nothing, EventArgs.Empty)
+                     state = {t.Text, t.mnuDsgnSave.Enabled}
+                 End Sub)
+        Assert.Equal(New Object() {"棚札作成ツール", False}, state)
+        Assert.Equal("", File.ReadAllText(hdn))
+    End Sub
+
+    ' With 縦横比を保つ, a second logo of another shape takes its own size.
+    <Fact>
+    Public Sub ASecondLogoTakesItsOwnSizeWhenTheRatioIsKept()
+        Dim size As Object() = Nothing
+        WithTags({({"1", "A-1", "りんご", "110", "", ""})},
+                 Sub(t)
+                     Driver.PutLogo()
+                     Using square As New Drawing.Bitmap(30, 30)
+                         square.Save(Path.Combine(strMyDocPath, "四角.gif"), Drawing.Imaging.ImageFormat.Gif)
+                     End Using
+                     t.TabControl1.SelectedIndex = 5
+                     t.CheckLogo.Checked = True
+                     For Each logo As String In {"ロゴ.gif", "四角.gif"}
+                         Using Driver.AnswerOnce(t.OpenFileDialog1, logo, HpcMakerCm.My.MyProject.Forms.frmMain, t)
+                             t.cmdLogoName.PerformClick()
+                         End Using
+                         t.Check比率.Checked = True
+                     Next
+                     size = {t.NUDLogoWidth.Value, t.NUDLogoHeight.Value}
+                 End Sub)
+        Assert.Equal(New Object() {30D, 30D}, size)
+    End Sub
+
 End Class
