@@ -100,10 +100,9 @@ Public Class NefudaTests
     End Sub
 
     ' frmNefuda opened from frmMain's menu for one checked item; act runs on it, then it closes.
-    ' The logo dialog is answered with ロゴ.gif, and other windows are closed.
+    ' Other windows are closed, but for the file dialogs that act answers itself.
     Private Sub WithCards(ByVal act As Action(Of frmNefuda))
         Driver.StartMain()
-        Driver.PutLogo()
         Dim main As frmMain = HpcMakerCm.My.MyProject.Forms.frmMain
         Dim form As frmNefuda = HpcMakerCm.My.MyProject.Forms.frmNefuda
         main.ListView1.Items.Clear()
@@ -118,25 +117,36 @@ Public Class NefudaTests
                                     End Try
                                 End Sub
         clicker.Start()
-        Using Driver.AnswerOnce(form.OpenFileDialog1, "ロゴ.gif", main, form)
+        Using Driver.Watch(Sub(f) If f.Modal AndAlso f IsNot form AndAlso f IsNot DialogField(form.OpenFileDialog1, "form") Then f.Close())
             main.mnuCyoufu_Click(Nothing, EventArgs.Empty)
         End Using
     End Sub
 
-    ' With 縦横比を保つ, a height typed into its box sets the logo's width.
+    ' With 縦横比を保つ, a height typed into its box sets the logo's width, and a second logo of
+    ' another shape then takes its own size.
     <Fact>
     Public Sub TheLogosHeightDrivesItsWidthWhenTheRatioIsKept()
-        Dim width As Decimal
+        Dim sizes As New List(Of Decimal)
         WithCards(Sub(form)
+                      Driver.PutLogo()
+                      Using square As New Drawing.Bitmap(30, 30)
+                          square.Save(Path.Combine(strMyDocPath, "四角.gif"), Drawing.Imaging.ImageFormat.Gif)
+                      End Using
                       form.TabControl1.SelectedIndex = 3
                       form.CheckLogo.Checked = True
-                      form.cmdCLogo.PerformClick()
+                      Using Driver.AnswerOnce(form.OpenFileDialog1, "ロゴ.gif", HpcMakerCm.My.MyProject.Forms.frmMain, form)
+                          form.cmdCLogo.PerformClick()
+                      End Using
                       form.Check比率.Checked = True
                       form.NUDLogoHeight.Focus()
                       form.NUDLogoHeight.Value = 10
-                      width = form.NUDLogoWidth.Value
+                      sizes.Add(form.NUDLogoWidth.Value)
+                      Using Driver.AnswerOnce(form.OpenFileDialog1, "四角.gif", HpcMakerCm.My.MyProject.Forms.frmMain, form)
+                          form.cmdCLogo.PerformClick()
+                      End Using
+                      sizes.AddRange({form.NUDLogoWidth.Value, form.NUDLogoHeight.Value})
                   End Sub)
-        Assert.Equal(20D, width)
+        Assert.Equal({20D, 30D, 30D}, sizes.ToArray())
     End Sub
 
     <Fact>
