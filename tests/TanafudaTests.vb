@@ -117,13 +117,6 @@ Public Class TanafudaTests
             forms.frmMain.ListView1.Items.Add(New ListViewItem(row))
         Next
         Dim t As frmTanafuda = forms.frmTanafuda
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                        If f Is t OrElse f Is forms.frmMain OrElse f Is DialogField(t.OpenFileDialog1, "form") OrElse f Is DialogField(t.SaveFileDialog1, "form") OrElse Not f.Modal Then Continue For
-                                        Driver.Press(f, "No")
-                                    Next
-                                End Sub
         Dim clicker As New Timer With {.Interval = 200}
         AddHandler clicker.Tick, Sub()
                                      clicker.Stop()
@@ -133,10 +126,10 @@ Public Class TanafudaTests
                                          t.Close()
                                      End Try
                                  End Sub
-        closer.Start()
         clicker.Start()
-        forms.frmMain.mnuTanafuda_Click(Nothing, EventArgs.Empty)
-        closer.Stop()
+        Using Driver.Watch(Sub(f) If f.Modal AndAlso f IsNot t AndAlso f IsNot DialogField(t.OpenFileDialog1, "form") Then Driver.Press(f, "No"))
+            forms.frmMain.mnuTanafuda_Click(Nothing, EventArgs.Empty)
+        End Using
     End Sub
 
     ' Shown tax-excluded (税抜) from the list's tax-included prices, the tax is the price less its
