@@ -189,9 +189,7 @@ L0:
         On Error GoTo L0
         Dim vbRetun As Short
         CheckSaveFile = 1
-        ' OkCancel (1) Or AbortRetryIgnore (2) gives style 3, the same value as YesNoCancel. That
-        ' is why the result is compared with Yes, No and Cancel below.
-        vbRetun = MsgBox("価格表の変更を保存しますか?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "変更保存の確認")
+        vbRetun = MsgBox("価格表の変更を保存しますか?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "変更保存の確認")
         If vbRetun = MsgBoxResult.Yes Then
             If strFileName = "" Then
                 With SaveFileDialog1
@@ -234,7 +232,7 @@ L0:
         On Error GoTo L0
         Dim vbRetun As Short
         CheckSaveExcelAsCsv = 1
-        vbRetun = MsgBox("ExcelファイルをCSV形式で保存しますか?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "CSVファイル保存の確認")
+        vbRetun = MsgBox("ExcelファイルをCSV形式で保存しますか?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "CSVファイル保存の確認")
         If vbRetun = MsgBoxResult.Yes Then
             With SaveFileDialog1
                 .InitialDirectory = strMyDocPath
