@@ -188,8 +188,8 @@ Partial Friend Class frmMain
 			Exit Sub
 		End If
 
-		If InStr(1, txt品番.Text, Chr(34), CompareMethod.Text) Then
-			MsgBox("品番等にダブルコーテーション(" & Chr(34) & ")は使用できません.", MsgBoxStyle.Information, "登録確認")
+		If InStr(1, txt品番.Text, vbWQ, CompareMethod.Text) Then
+			MsgBox("品番等にダブルコーテーション(" & vbWQ & ")は使用できません.", MsgBoxStyle.Information, "登録確認")
 			txt品番.Focus()
 			Exit Sub
 		End If
@@ -207,8 +207,8 @@ Partial Friend Class frmMain
 			Exit Sub
 		End If
 
-		If InStr(1, txt商品名.Text, Chr(34), CompareMethod.Text) Then
-			MsgBox("商品名にダブルコーテーション(" & Chr(34) & ")は使用できません.", MsgBoxStyle.Information, "登録確認")
+		If InStr(1, txt商品名.Text, vbWQ, CompareMethod.Text) Then
+			MsgBox("商品名にダブルコーテーション(" & vbWQ & ")は使用できません.", MsgBoxStyle.Information, "登録確認")
 			txt商品名.Focus()
 			Exit Sub
 		End If
@@ -219,8 +219,8 @@ Partial Friend Class frmMain
 			Exit Sub
 		End If
 
-		If InStr(1, txt備考.Text, Chr(34), CompareMethod.Text) Then
-			MsgBox("備考にダブルコーテーション(" & Chr(34) & ")は使用できません.", MsgBoxStyle.Information, "登録確認")
+		If InStr(1, txt備考.Text, vbWQ, CompareMethod.Text) Then
+			MsgBox("備考にダブルコーテーション(" & vbWQ & ")は使用できません.", MsgBoxStyle.Information, "登録確認")
 			txt備考.Focus()
 			Exit Sub
 		End If

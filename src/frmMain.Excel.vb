@@ -339,8 +339,7 @@ Partial Friend Class frmMain
 
         Try
 
-            Dim strTax As String = ComboBoxTax.Text
-            Dim strRate As String = strTax.Replace("%", "")
+            Dim strRate As String = ComboBoxTax.Text.Replace("%", "")
             ' "8%" becomes 8 and then a rate of 0.08. Parsing uses the current culture, and text
             ' that isn't a number goes to the Catch.
             Dim decRate As Decimal = Decimal.Parse(strRate)

@@ -15,14 +15,12 @@ Partial Friend Class frmMain
 
         Const ARRAYMAX As Short = 127
 
-        Dim ret As String
         ' ARRAYMAX must equal the last index used below. Adding a line without raising it throws
         ' out of range, and the handler below then reports the failure.
         Dim s(0 To ARRAYMAX) As String
         Dim fn As Short
         On Error GoTo err_EXIT_Renamed
         '1
-        ret = MyIniPath
         s(0) = "[FontName]"
         s(1) = "0=ＭＳ Ｐゴシック"
         s(2) = "1=ＭＳ Ｐゴシック"
@@ -187,18 +185,18 @@ Partial Friend Class frmMain
         fn = CShort(FreeFile())
 
         ' Output mode truncates the file, so a failure partway leaves it incomplete.
-        FileOpen(CInt(fn), ret, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        FileOpen(fn, MyIniPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
         For i As Short = 0 To ARRAYMAX
-            PrintLine(CInt(fn), s(i))
+            PrintLine(fn, s(i))
         Next i
-        FileClose(CInt(fn))
+        FileClose(fn)
         Exit Sub
 
 err_EXIT_Renamed:
         MsgBox("初期化ファイルの作成に失敗しました", MsgBoxStyle.OkOnly, "エラー情報(MakeMyIni)")
         ' Errors from closing are ignored, including when no file was opened.
         On Error Resume Next
-        FileClose(CInt(fn))
+        FileClose(fn)
         Err.Clear()
     End Sub
 

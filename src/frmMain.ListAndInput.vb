@@ -12,7 +12,6 @@ Partial Friend Class frmMain
     Private Sub Plus130MyIni(ByVal sIniPath As String)
         On Error GoTo L0
 
-        Dim strTemp As String = ""
         Dim i As Short
         Dim lRet As Integer
         For i = 0 To 1
@@ -261,7 +260,6 @@ L0:
             blnChanged = False
             blnBeExcel = False
         Else
-            Dim blnCheckSave As Boolean = True
             CheckSaveExcelAsCsv = 0
             Exit Function
         End If

@@ -121,7 +121,6 @@ Partial Friend Class frmMain
     Public Sub mnuMakeCD_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuMakeCD.Click
         Dim i As Integer
         Dim myResult As Short
-        Dim StrCDG As String
         Dim strCD As String
         Dim KeepChanged As Boolean
 
@@ -142,8 +141,7 @@ Partial Friend Class frmMain
                     '数字のみであれば実行
                     If IsNumeric(.Items(i).SubItems(5).Text) Then
                         '12ketaであればチェックデジットを足す
-                        StrCDG = GetCheckDigit(.Items(i).SubItems(5).Text)
-                        strCD = StrCDG
+                        strCD = GetCheckDigit(.Items(i).SubItems(5).Text)
                         If strCD <> "" Then
                             '例外処理をはかる インデックスを示す params の値は有効範囲に含まれていません。
                             If .Items(i).SubItems.Count > 5 Then
@@ -482,7 +480,7 @@ Partial Friend Class frmMain
             strP = Replace(s, ",", "・")
             ' WriteLine wraps strings in double quotes, so quotes inside the text are removed to
             ' keep Input able to split the fields. Example: A,"B" becomes A・B.
-            strP = Replace(strP, Chr(34), "")
+            strP = Replace(strP, vbWQ, "")
             strP = Replace(strP, "'", "")
             ReplaceComma = strP
         Catch ex As Exception

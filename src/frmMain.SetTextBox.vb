@@ -77,8 +77,7 @@ Partial Friend Class frmMain
                         ' The box takes the 12 data digits. The 13th is the stored check digit,
                         ' compared with the computed one.
                         txtBarCode.Text = Microsoft.VisualBasic.Left(.SubItems(5).Text, 12)
-                        Dim ss As String = Microsoft.VisualBasic.Right(.SubItems(5).Text, 1)
-                        If ss <> GetCheckDigit(txtBarCode.Text) Then
+                        If Microsoft.VisualBasic.Right(.SubItems(5).Text, 1) <> GetCheckDigit(txtBarCode.Text) Then
                             MsgBox("バーコード・チェックデジット(最右桁)が違います.""登録ボタンで修正します.", MsgBoxStyle.Critical, "チェックデジット")
                         End If
 
@@ -87,8 +86,7 @@ Partial Friend Class frmMain
                         Me._OptionType_1.Checked = True
                         txtBarCode.MaxLength = 7
                         txtBarCode.Text = Microsoft.VisualBasic.Left(.SubItems(5).Text, 7)
-                        Dim ss As String = Microsoft.VisualBasic.Right(.SubItems(5).Text, 1)
-                        If ss <> GetCheckDigit(txtBarCode.Text) Then
+                        If Microsoft.VisualBasic.Right(.SubItems(5).Text, 1) <> GetCheckDigit(txtBarCode.Text) Then
                             MsgBox("バーコード・チェックデジット(最右桁)が違います.""登録ボタンで修正します.", MsgBoxStyle.Critical, "チェックデジット")
                         End If
                     ' With 12 or 7 digits no check digit is stored, so lblCD supplies it.

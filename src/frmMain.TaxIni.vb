@@ -79,9 +79,7 @@ Partial Friend Class frmMain
         Try
 
             Dim strIniTax As String
-            Dim strFileTmp As String
-            strFileTmp = strFileName
-            strIniTax = GetIniFile(strTaxIniPath, strFileTmp, "Tax")
+            strIniTax = GetIniFile(strTaxIniPath, strFileName, "Tax")
             ' An empty or non-numeric value falls back to curDefaultTax, so a bad entry never
             ' leaves curTax unset.
             If IsNumeric(strIniTax) = True Then
