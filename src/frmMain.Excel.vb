@@ -46,18 +46,18 @@ Partial Friend Class frmMain
 
         Try
 
-            Dim pl1 As Short = 0
-            Dim pl2 As Short
-            Dim pl3 As Short
+            Dim intRowCount As Short = 0
+            Dim intRow As Short
+            Dim intCol As Short
             'Rowは・・・見出し行は一行のため
-            pl2 = 1
+            intRow = 1
             'sheetオブジェクトのB列のセルへアクセス
-            Do While xlsSheet.Cells(pl2, 2).Value <> Nothing
+            Do While xlsSheet.Cells(intRow, 2).Value <> Nothing
                 ' Counting starts at row 1 and stops at the first row whose column B is empty, so
                 ' rows after a gap are never read. Short counters overflow past 32767 rows, and
                 ' the Catch below handles that.
-                pl1 = pl1 + 1
-                pl2 = pl2 + 1
+                intRowCount = intRowCount + 1
+                intRow = intRow + 1
                 System.Windows.Forms.Application.DoEvents()
             Loop
 
@@ -67,72 +67,72 @@ Partial Friend Class frmMain
                 .BeginUpdate()
                 .Items.Clear()
 
-                If pl1 <> 0 Then
+                If intRowCount <> 0 Then
                     'ListView1がセットされた状態から開始 Excel1行目に項目名があることが前提となっている
-                    For pl2 = 1 To pl1
-                        .Items.Add(CStr(pl2))
+                    For intRow = 1 To intRowCount
+                        .Items.Add(CStr(intRow))
                         ' Columns are filled in order 1 to 5, so when column k is reached the item
                         ' usually holds k subitems and Insert(k) appends at the end. The subitem
                         ' index always equals the Excel column number.
-                        For pl3 = 1 To 5
-                            Select Case pl3
+                        For intCol = 1 To 5
+                            Select Case intCol
                                 Case 3
-                                    If xlsSheet.Cells(pl2, pl3).Value <> Nothing Then
-                                        If .Items(pl2 - 1).SubItems.Count > 3 Then
+                                    If xlsSheet.Cells(intRow, intCol).Value <> Nothing Then
+                                        If .Items(intRow - 1).SubItems.Count > 3 Then
                                             ' Thousands separators, no decimals, e.g. 12345.6
                                             ' shows as "12,346".
-                                            .Items.Item(pl2 - 1).SubItems(3).Text = Format(xlsSheet.Cells(pl2, pl3).Value, "#,##0")
+                                            .Items.Item(intRow - 1).SubItems(3).Text = Format(xlsSheet.Cells(intRow, intCol).Value, "#,##0")
 
                                         Else
-                                            .Items(pl2 - 1).SubItems.Insert(3, New ListViewItem.ListViewSubItem(Nothing, Format(xlsSheet.Cells(pl2, pl3).Value, "#,##0")))
+                                            .Items(intRow - 1).SubItems.Insert(3, New ListViewItem.ListViewSubItem(Nothing, Format(xlsSheet.Cells(intRow, intCol).Value, "#,##0")))
                                         End If
                                     Else
-                                        .Items(pl2 - 1).SubItems.Insert(3, New ListViewItem.ListViewSubItem(Nothing, ""))
+                                        .Items(intRow - 1).SubItems.Insert(3, New ListViewItem.ListViewSubItem(Nothing, ""))
                                     End If
 
                                 Case 5
-                                    If xlsSheet.Cells(pl2, pl3).Value <> Nothing Then
+                                    If xlsSheet.Cells(intRow, intCol).Value <> Nothing Then
                                         ' A trailing "B" is dropped from the image name, e.g.
                                         ' "img01B" becomes "img01". A cell holding only "B"
                                         ' becomes an empty name.
-                                        If Strings.Right(xlsSheet.Cells(pl2, pl3).Value, 1) = "B" Then
-                                            If .Items(pl2 - 1).SubItems.Count > 5 Then
-                                                .Items.Item(pl2 - 1).SubItems(5).Text = Strings.Left(xlsSheet.Cells(pl2, pl3).Value, Len(xlsSheet.Cells(pl2, pl3).Value) - 1)
+                                        If Strings.Right(xlsSheet.Cells(intRow, intCol).Value, 1) = "B" Then
+                                            If .Items(intRow - 1).SubItems.Count > 5 Then
+                                                .Items.Item(intRow - 1).SubItems(5).Text = Strings.Left(xlsSheet.Cells(intRow, intCol).Value, Len(xlsSheet.Cells(intRow, intCol).Value) - 1)
                                             Else
-                                                .Items(pl2 - 1).SubItems.Insert(5, New ListViewItem.ListViewSubItem(Nothing, Strings.Left(xlsSheet.Cells(pl2, pl3).Value, Len(xlsSheet.Cells(pl2, pl3).Value) - 1)))
+                                                .Items(intRow - 1).SubItems.Insert(5, New ListViewItem.ListViewSubItem(Nothing, Strings.Left(xlsSheet.Cells(intRow, intCol).Value, Len(xlsSheet.Cells(intRow, intCol).Value) - 1)))
                                             End If
                                         Else
-                                            If .Items(pl2 - 1).SubItems.Count > 5 Then
-                                                .Items.Item(pl2 - 1).SubItems(5).Text = xlsSheet.Cells(pl2, pl3).Value '画像ファイル名
+                                            If .Items(intRow - 1).SubItems.Count > 5 Then
+                                                .Items.Item(intRow - 1).SubItems(5).Text = xlsSheet.Cells(intRow, intCol).Value '画像ファイル名
                                             Else
 
-                                                .Items(pl2 - 1).SubItems.Insert(5, New ListViewItem.ListViewSubItem(Nothing, xlsSheet.Cells(pl2, pl3).Value))
+                                                .Items(intRow - 1).SubItems.Insert(5, New ListViewItem.ListViewSubItem(Nothing, xlsSheet.Cells(intRow, intCol).Value))
                                             End If
                                         End If
 
                                     Else
-                                        If .Items(pl2 - 1).SubItems.Count > 5 Then
-                                            .Items.Item(pl2 - 1).SubItems(5).Text = ""
+                                        If .Items(intRow - 1).SubItems.Count > 5 Then
+                                            .Items.Item(intRow - 1).SubItems(5).Text = ""
                                         Else
 
-                                            .Items(pl2 - 1).SubItems.Insert(5, New ListViewItem.ListViewSubItem(Nothing, ""))
+                                            .Items(intRow - 1).SubItems.Insert(5, New ListViewItem.ListViewSubItem(Nothing, ""))
                                         End If
 
                                     End If
                                 Case Else
-                                    If .Items(pl2 - 1).SubItems.Count > pl3 Then
-                                        .Items.Item(pl2 - 1).SubItems(pl3).Text = xlsSheet.Cells(pl2, pl3).Value
+                                    If .Items(intRow - 1).SubItems.Count > intCol Then
+                                        .Items.Item(intRow - 1).SubItems(intCol).Text = xlsSheet.Cells(intRow, intCol).Value
                                     Else
 
-                                        .Items(pl2 - 1).SubItems.Insert(pl3, New ListViewItem.ListViewSubItem(Nothing, xlsSheet.Cells(pl2, pl3).Value))
+                                        .Items(intRow - 1).SubItems.Insert(intCol, New ListViewItem.ListViewSubItem(Nothing, xlsSheet.Cells(intRow, intCol).Value))
                                     End If
 
                             End Select
 
                             System.Windows.Forms.Application.DoEvents()
-                        Next pl3
+                        Next intCol
                         System.Windows.Forms.Application.DoEvents()
-                    Next pl2
+                    Next intRow
 
                 End If
 

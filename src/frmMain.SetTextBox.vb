@@ -6,9 +6,9 @@ Partial Friend Class frmMain
 #Region "テキストボックスのセット"
     Public Sub SetTextBox()
 
-        ' Any failure below, such as CInt on a non-numeric or out-of-range price, jumps to eee.
-        ' Fields already set stay filled.
-        On Error GoTo eee
+        ' Any failure below, such as CInt on a non-numeric or out-of-range price, jumps to
+        ' ErrorHandler. Fields already set stay filled.
+        On Error GoTo ErrorHandler
 
         If ListView1.SelectedItems.Count <> 0 Then
 
@@ -130,7 +130,7 @@ Partial Friend Class frmMain
             ClearTextBox()
         End If
         Exit Sub
-eee:
+ErrorHandler:
         MsgBox("エラーが発生しました(main.SetTextBox)" _
            & vbCrLf & "エラー番号: " & Str(Err.Number) & vbCrLf _
            & "内容: " & Err.Description, MsgBoxStyle.Critical, "エラー情報")
