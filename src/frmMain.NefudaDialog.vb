@@ -238,8 +238,8 @@ Partial Friend Class frmMain
                             .lblHontai_4.Text = VB6.Format(Int(CInt(Me.ListView1.Items(lngTargetList(4)).SubItems(3).Text) / (1 + curTax) + 0.99), "#,##0")
                     End Select
                     .lblJanCode_4.Text = Me.ListView1.Items(lngTargetList(4)).SubItems(5).Text
-                    ' Only slots 4 to 9 touch their counter control, and only to enable it.
-                    ' Nothing in this method disables one again.
+                    ' Only slots 4 to 9 enable their counter control here. Slots 1 to 9 disable
+                    ' it when they are unused.
                     .NUDCCount_4.Enabled = True
                 End If
 
