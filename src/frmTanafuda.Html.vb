@@ -9,12 +9,12 @@ Partial Friend Class frmTanafuda
     ''' temp.html under strAppDataPath, replacing any earlier file.
     ''' </summary>
     Private Sub MakeHtmlFile()
-        Dim strInt As Short
+        Dim intFileNum As Short
         Dim bytWriteNum As Integer
 
-        Dim strMF() As String = New String(6) {}
-        Dim strMC() As String = New String(6) {}
-        Dim strMA() As String = New String(5) {}
+        Dim strAreaFont() As String = New String(6) {}
+        Dim strAreaFontName() As String = New String(6) {}
+        Dim strAreaAlign() As String = New String(5) {}
         Dim strLogoA As String = ""
 
         ' Both the success path and the Catch reset the cursor.
@@ -29,30 +29,30 @@ Partial Friend Class frmTanafuda
                 ' starts at the size.
                 Select Case mdlCapricorn.strMFontStyle(i)
                     Case "太字"
-                        strMF(i) = "normal normal bold "
+                        strAreaFont(i) = "normal normal bold "
                     Case "斜体"
-                        strMF(i) = "italic normal normal "
+                        strAreaFont(i) = "italic normal normal "
                     Case "両方"
-                        strMF(i) = "italic normal bold "
+                        strAreaFont(i) = "italic normal bold "
                     Case "通常"
-                        strMF(i) = "normal normal normal "
+                        strAreaFont(i) = "normal normal normal "
                 End Select
             Next i
 
             For i = 0 To 6
                 ' The name is quoted so that a family name containing spaces stays one font in the
                 ' shorthand.
-                strMC(i) = """" & mdlCapricorn.strMFontName(i) & """"
+                strAreaFontName(i) = """" & mdlCapricorn.strMFontName(i) & """"
             Next i
 
             For i = 0 To 5
                 Select Case mdlCapricorn.strMFontAlign(i)
                     Case "右"
-                        strMA(i) = "right"
+                        strAreaAlign(i) = "right"
                     Case "左"
-                        strMA(i) = "left"
+                        strAreaAlign(i) = "left"
                     Case "中央"
-                        strMA(i) = "center"
+                        strAreaAlign(i) = "center"
                 End Select
             Next i
 
@@ -66,40 +66,40 @@ Partial Friend Class frmTanafuda
                     strLogoA = "left"
             End Select
 
-            Dim str1 As String
-            Dim str2 As String
-            Dim str3 As String
-            Dim str4 As String
-            Dim str5 As String
+            Dim strDivWidth As String
+            Dim strDivHeight As String
+            Dim strOverflow As String
+            Dim strCellWidth As String
+            Dim strTableWidth As String
             ' A fixed height clips content that does not fit (overflow:hidden). Otherwise the card
             ' grows with its content.
             If mdlCapricorn.bytCardHeightStyle = 1 Then
-                str2 = "height:" & mdlCapricorn.strCardHeight & "mm;"
-                str3 = "overflow:hidden;"
+                strDivHeight = "height:" & mdlCapricorn.strCardHeight & "mm;"
+                strOverflow = "overflow:hidden;"
             Else
-                str2 = ""
-                str3 = "overflow:visible;"
+                strDivHeight = ""
+                strOverflow = "overflow:visible;"
             End If
 
-            Dim str0 As String
+            Dim strPadding As String
             If mdlCapricorn.bytCardWidthStyle = 1 Then
-                ' With a fixed width, the card div is 1 mm narrower than its grid cell (str4).
+                ' With a fixed width, the card div is 1 mm narrower than its grid cell (strCellWidth).
                 ' Example: strCardWidth "60" gives a 59 mm div inside a 60 mm td. CShort throws on
                 ' a non-numeric width, and the Catch below handles it.
-                str1 = "width:" & (CShort(mdlCapricorn.strCardWidth) - 1) & "mm;"
-                str4 = "width:" & mdlCapricorn.strCardWidth & "mm;"
-                str5 = ""
+                strDivWidth = "width:" & (CShort(mdlCapricorn.strCardWidth) - 1) & "mm;"
+                strCellWidth = "width:" & mdlCapricorn.strCardWidth & "mm;"
+                strTableWidth = ""
             Else
-                ' Without a fixed width, the page tables are 100% wide (str5). Under
+                ' Without a fixed width, the page tables are 100% wide (strTableWidth). Under
                 ' table-layout:fixed the columns then share the page width equally.
-                str1 = "width:100%;"
-                str4 = ""
-                str5 = "width:100%;"
+                strDivWidth = "width:100%;"
+                strCellWidth = ""
+                strTableWidth = "width:100%;"
             End If
 
             ' CSS padding order is top, right, bottom, left, taken from indices 0, 3, 1, 2.
             ' Example: padding(0..3) = 2, 3, 4, 5 gives "padding:2mm 5mm 3mm 4mm;".
-            str0 = "padding:" & mdlCapricorn.strCardPadding(0) & "mm " & mdlCapricorn.strCardPadding(3) & "mm " & mdlCapricorn.strCardPadding(1) & "mm " & mdlCapricorn.strCardPadding(2) & "mm;"
+            strPadding = "padding:" & mdlCapricorn.strCardPadding(0) & "mm " & mdlCapricorn.strCardPadding(3) & "mm " & mdlCapricorn.strCardPadding(1) & "mm " & mdlCapricorn.strCardPadding(2) & "mm;"
 
             Dim str罫線 As String
 
@@ -111,13 +111,13 @@ Partial Friend Class frmTanafuda
                 str罫線 = "border-style:none;"
             End If
 
-            strInt = FreeFile()
+            intFileNum = FreeFile()
 
             Dim strData() As String
             ' strData must hold every generated line. It allows 256 slots for the head and closing
             ' lines plus five per item for the grid. A write past its end raises and lands in the
             ' Catch.
-            ReDim strData(CInt(lngCount) * 5 + 256)
+            ReDim strData(lngCount * 5 + 256)
 
             bytWriteNum = 1
             ' Lines are stored from index 1. Slot 0 is never written and the output loop also
@@ -144,60 +144,60 @@ Partial Friend Class frmTanafuda
             bytWriteNum += 1
             strData(bytWriteNum) = "table.pagebreak {page-break-after:always; border-collapse:collapse; " & str罫線
             bytWriteNum += 1
-            strData(bytWriteNum) = "        table-layout:fixed;" & str5 & "}"
+            strData(bytWriteNum) = "        table-layout:fixed;" & strTableWidth & "}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "table.nobreak {border-collapse:collapse; " & str罫線 & " table-layout:fixed;" & str5 & "}"
+            strData(bytWriteNum) = "table.nobreak {border-collapse:collapse; " & str罫線 & " table-layout:fixed;" & strTableWidth & "}"
             bytWriteNum += 1
             strData(bytWriteNum) = "table.card {width:100%;}"
             bytWriteNum += 1
             strData(bytWriteNum) = "table.inside {width:100%; border-style:none;}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "td.area0 {font:" & strMF(0) & mdlCapricorn.strMFontSize(0) & " " & strMC(0) & ";"
+            strData(bytWriteNum) = "td.area0 {font:" & strAreaFont(0) & mdlCapricorn.strMFontSize(0) & " " & strAreaFontName(0) & ";"
             bytWriteNum += 1
-            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(0) & "; text-align:" & strMA(0) & ";}"
+            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(0) & "; text-align:" & strAreaAlign(0) & ";}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "td.area1 {font:" & strMF(1) & mdlCapricorn.strMFontSize(1) & " " & strMC(1) & ";"
+            strData(bytWriteNum) = "td.area1 {font:" & strAreaFont(1) & mdlCapricorn.strMFontSize(1) & " " & strAreaFontName(1) & ";"
             bytWriteNum += 1
-            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(1) & "; text-align:" & strMA(1) & ";"
+            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(1) & "; text-align:" & strAreaAlign(1) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        background-color:" & mdlCapricorn.strBackColorB & ";}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "td.area2 {font:" & strMF(2) & mdlCapricorn.strMFontSize(2) & " " & strMC(2) & ";"
+            strData(bytWriteNum) = "td.area2 {font:" & strAreaFont(2) & mdlCapricorn.strMFontSize(2) & " " & strAreaFontName(2) & ";"
             bytWriteNum += 1
-            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(2) & "; text-align:" & strMA(2) & ";"
+            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(2) & "; text-align:" & strAreaAlign(2) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        background-color:" & mdlCapricorn.strBackColorB & ";}"
             bytWriteNum += 1
             ' The yen and en marks beside the price take font slot 6 but colour slot 3, the price
             ' colour. Their alignment is fixed (right and left) so they sit against the price.
-            ' That is why strMA has only six entries.
-            strData(bytWriteNum) = "td.area30 {font:" & strMF(6) & mdlCapricorn.strMFontSize(6) & " " & strMC(6) & ";"
+            ' That is why strAreaAlign has only six entries.
+            strData(bytWriteNum) = "td.area30 {font:" & strAreaFont(6) & mdlCapricorn.strMFontSize(6) & " " & strAreaFontName(6) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(3) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        text-align:right; background-color:" & mdlCapricorn.strBackColorB & ";}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "td.area31 {font:" & strMF(3) & mdlCapricorn.strMFontSize(3) & " " & strMC(3) & ";"
+            strData(bytWriteNum) = "td.area31 {font:" & strAreaFont(3) & mdlCapricorn.strMFontSize(3) & " " & strAreaFontName(3) & ";"
             bytWriteNum += 1
-            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(3) & "; text-align:" & strMA(3) & ";"
+            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(3) & "; text-align:" & strAreaAlign(3) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        background-color:" & mdlCapricorn.strBackColorB & ";}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "td.area32 {font:" & strMF(6) & mdlCapricorn.strMFontSize(6) & " " & strMC(6) & ";"
+            strData(bytWriteNum) = "td.area32 {font:" & strAreaFont(6) & mdlCapricorn.strMFontSize(6) & " " & strAreaFontName(6) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(3) & "; text-align:left;"
             bytWriteNum += 1
             strData(bytWriteNum) = "        background-color:" & mdlCapricorn.strBackColorB & ";}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "td.area4 {font:" & strMF(4) & mdlCapricorn.strMFontSize(4) & " " & strMC(4) & ";"
+            strData(bytWriteNum) = "td.area4 {font:" & strAreaFont(4) & mdlCapricorn.strMFontSize(4) & " " & strAreaFontName(4) & ";"
             bytWriteNum += 1
-            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(4) & "; text-align:" & strMA(4) & ";"
+            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(4) & "; text-align:" & strAreaAlign(4) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        background-color:" & mdlCapricorn.strBackColorB & ";}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "td.area5 {font:" & strMF(5) & mdlCapricorn.strMFontSize(5) & " " & strMC(5) & ";"
+            strData(bytWriteNum) = "td.area5 {font:" & strAreaFont(5) & mdlCapricorn.strMFontSize(5) & " " & strAreaFontName(5) & ";"
             bytWriteNum += 1
-            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(5) & "; text-align:" & strMA(5) & ";"
+            strData(bytWriteNum) = "        color:" & mdlCapricorn.strMFontColor(5) & "; text-align:" & strAreaAlign(5) & ";"
             bytWriteNum += 1
             strData(bytWriteNum) = "        background-color:" & mdlCapricorn.strBackColorB & ";}"
             bytWriteNum += 1
@@ -208,11 +208,11 @@ Partial Friend Class frmTanafuda
             bytWriteNum += 1
             ' With a fixed width this is the full card width. Otherwise it is empty and the cell
             ' takes its share of the table.
-            strData(bytWriteNum) = "td.top {vertical-align:top; " & str罫線 & " " & str4 & "}"
+            strData(bytWriteNum) = "td.top {vertical-align:top; " & str罫線 & " " & strCellWidth & "}"
             bytWriteNum += 1
-            strData(bytWriteNum) = "div.card {" & str2 & str1
+            strData(bytWriteNum) = "div.card {" & strDivHeight & strDivWidth
             bytWriteNum += 1
-            strData(bytWriteNum) = "        margin:0px;" & str0 & str3
+            strData(bytWriteNum) = "        margin:0px;" & strPadding & strOverflow
             bytWriteNum += 1
             strData(bytWriteNum) = "        border-style:" & mdlCapricorn.strWakuStyle & "; border-width:" & mdlCapricorn.strWakuWidth & "pt;"
             bytWriteNum += 1
@@ -220,9 +220,9 @@ Partial Friend Class frmTanafuda
             bytWriteNum += 1
             ' div.dumm copies the card's size, padding and overflow but has no frame, so blank
             ' slots occupy the same space as cards.
-            strData(bytWriteNum) = "div.dumm {" & str2 & str1
+            strData(bytWriteNum) = "div.dumm {" & strDivHeight & strDivWidth
             bytWriteNum += 1
-            strData(bytWriteNum) = "        margin:0px;" & str0 & str3
+            strData(bytWriteNum) = "        margin:0px;" & strPadding & strOverflow
             bytWriteNum += 1
             strData(bytWriteNum) = "        border-style:none;}"
             bytWriteNum += 1
@@ -232,15 +232,15 @@ Partial Friend Class frmTanafuda
             Dim lngCounts As Integer
             lngCounts = 0
 
-            Dim i3, i4 As Integer
+            Dim intPage, intRow As Integer
             ' One table is emitted per printed page of intBunkatsuW × intBunkatsuH cards. Full
             ' pages that more cards follow get class pagebreak, so a page break follows them, and
             ' the last page gets nobreak. Example: 25 items on a 3×4 grid (12 per page) makes
             ' pages 0 and 1 pagebreak (12 and 24 are < 25) and page 2 nobreak. When the count is
             ' an exact multiple, for example 24 items, page 1 is nobreak and the final pass
             ' still runs and writes an empty nobreak table.
-            For i3 = 0 To CInt(Int(lngCount / (mdlCapricorn.intBunkatsuW * mdlCapricorn.intBunkatsuH)))
-                If ((i3 + 1) * (mdlCapricorn.intBunkatsuH * mdlCapricorn.intBunkatsuW) < lngCount) Then
+            For intPage = 0 To CInt(Int(lngCount / (mdlCapricorn.intBunkatsuW * mdlCapricorn.intBunkatsuH)))
+                If ((intPage + 1) * (mdlCapricorn.intBunkatsuH * mdlCapricorn.intBunkatsuW) < lngCount) Then
                     strData(bytWriteNum) = "<table class=""pagebreak"" cellspacing=""0"">"
                     bytWriteNum += 1
                 Else
@@ -249,7 +249,7 @@ Partial Friend Class frmTanafuda
                 End If
                 ' Every started row reads intBunkatsuW entries from the item arrays, so those
                 ' arrays must reach at least the end of the last started row.
-                For i4 = 1 To mdlCapricorn.intBunkatsuH
+                For intRow = 1 To mdlCapricorn.intBunkatsuH
                     ' Once every item has been placed, no new row is started. A row that has
                     ' started always fills all intBunkatsuW cells, because nothing inside the cell
                     ' loop checks lngCount.
@@ -371,29 +371,29 @@ Partial Friend Class frmTanafuda
                     ' Next has already moved bytWriteNum to the slot after the row's last cell.
                     strData(bytWriteNum) = "</tr>"
                     bytWriteNum += 1
-                Next i4
+                Next intRow
                 strData(bytWriteNum) = "</table>"
                 bytWriteNum += 1
-            Next i3
+            Next intPage
             ' bytWriteNum is not advanced after the closing line, so it is the index of the last
             ' line to write.
             strData(bytWriteNum) = "</body></html>"
 
-            Dim bytMax As Integer
-            bytMax = bytWriteNum
+            Dim intMaxLine As Integer
+            intMaxLine = bytWriteNum
 
             Dim strFileName As String
             strFileName = mdlCapricorn.strAppDataPath & "\temp.html"
 
             ' The file is opened only after every line has been built. A failure while building
             ' leaves the previous temp.html as it was.
-            FileOpen(CInt(strInt), strFileName, VB.OpenMode.Output)
+            FileOpen(intFileNum, strFileName, VB.OpenMode.Output)
 
-            For bytWriteNum = 1 To bytMax
-                PrintLine(CInt(strInt), strData(bytWriteNum))
+            For bytWriteNum = 1 To intMaxLine
+                PrintLine(intFileNum, strData(bytWriteNum))
                 System.Windows.Forms.Application.DoEvents()
             Next bytWriteNum
-            FileClose(CInt(strInt))
+            FileClose(intFileNum)
 
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 
@@ -409,7 +409,7 @@ Partial Friend Class frmTanafuda
             ' The nested Try keeps a failure from closing the file number inside the handler from
             ' escaping this method.
             Try
-                FileClose(CInt(strInt))
+                FileClose(intFileNum)
             Finally
                 Err.Clear()
             End Try
