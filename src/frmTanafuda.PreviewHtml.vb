@@ -8,7 +8,7 @@ Partial Friend Class frmTanafuda
 	''' fall through each Select and leave their string empty, so that part is left out of the page.
 	''' </summary>
 	Private Sub MakePreviewHtml()
-		Dim sngFileNum As Short
+		Dim intFileNum As Short
 		' Lines are stored from index 1, and the page currently uses indices 1 to 55. Adding more
 		' than five lines past that overflows this bound and ends in the Catch.
 		Dim strS(60) As String
@@ -20,7 +20,7 @@ Partial Friend Class frmTanafuda
 		Dim strCardPadding As String
 		Dim strCardWidth As String
 		Dim strCardHeight As String
-		Dim strCardBorder As String
+		Dim strCardOverflow As String
 		Dim strCardbodyWidth As String
 		Dim strLogoSize As String = ""
 		Dim strHeadString As String = ""
@@ -266,10 +266,10 @@ Partial Friend Class frmTanafuda
 			If bytCardHeightStyle = 1 Then
 				' A fixed height clips anything beyond it, while a free height lets the card grow.
 				strCardHeight = "height:" & mdlCapricorn.strCardHeight & "mm;"
-				strCardBorder = "overflow:hidden;"
+				strCardOverflow = "overflow:hidden;"
 			Else
 				strCardHeight = ""
-				strCardBorder = "overflow:visible;"
+				strCardOverflow = "overflow:visible;"
 			End If
 			'幅指定
 			If bytCardWidthStyle = 1 Then
@@ -284,7 +284,7 @@ Partial Friend Class frmTanafuda
 			'余白指定
 			strCardPadding = "padding:" & mdlCapricorn.strCardPadding(0) & "mm " & mdlCapricorn.strCardPadding(3) & "mm " & mdlCapricorn.strCardPadding(1) & "mm " & mdlCapricorn.strCardPadding(2) & "mm;"
 			'----------------------------HTMLテキスト書き込み-----------------------------------
-			sngFileNum = FreeFile
+			intFileNum = FreeFile
 			i = 1
 			strS(i) = "<!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.01 Transitional//EN"">"
 			i = i + 1
@@ -388,7 +388,7 @@ Partial Friend Class frmTanafuda
 			i = i + 1
 			strS(i) = "div.card {" & strCardHeight & strCardWidth
 			i = i + 1
-			strS(i) = "        margin:0px;" & strCardPadding & strCardBorder
+			strS(i) = "        margin:0px;" & strCardPadding & strCardOverflow
 			i = i + 1
 			strS(i) = "        border-style:" & strWakuStyle & ";"
 			i = i + 1
@@ -414,14 +414,14 @@ Partial Friend Class frmTanafuda
 			' The same file is overwritten on every call.
 			strSampleFileName = strAppDataPath & "\tempprev.html"
 			
-			FileOpen(sngFileNum, strSampleFileName, OpenMode.Output)
+			FileOpen(intFileNum, strSampleFileName, OpenMode.Output)
 			For i = 1 To intMaxLine
-				PrintLine(sngFileNum, strS(i))
+				PrintLine(intFileNum, strS(i))
 				' Lets the form repaint while lines are written.
 				System.Windows.Forms.Application.DoEvents()
 			Next 
 			
-			FileClose((sngFileNum))
+			FileClose(intFileNum)
 			Cursor.Current = Cursors.Default
 			Exit Sub
 		Catch ex As Exception
@@ -430,7 +430,7 @@ Partial Friend Class frmTanafuda
 			
 			Try
 				' Closes the file number in case the error came after the file was opened.
-				FileClose((sngFileNum))
+				FileClose(intFileNum)
 			Finally
 				Err.Clear()
 			End Try
