@@ -491,15 +491,15 @@ Partial Friend Class frmTanafuda
             ' A non-numeric count in either box leaves the current list untouched.
             If Not (VB.IsNumeric(cmbCountH.Text)) Or Not (VB.IsNumeric(cmbCountW.Text)) Then Exit Sub
 
-            Dim bytPos As Short
+            Dim intPosCount As Short
             ' Short × Short is computed as Short. A product above 32767 raises OverflowException,
             ' which the Catch reports.
-            bytPos = CShort(cmbCountH.Text) * CShort(cmbCountW.Text)
+            intPosCount = CShort(cmbCountH.Text) * CShort(cmbCountW.Text)
 
             Dim i As Short
             cmbStartPos.Items.Clear()
-            For i = 1 To bytPos
-                cmbStartPos.Items.Add(CStr(CInt(i)))
+            For i = 1 To intPosCount
+                cmbStartPos.Items.Add(CStr(i))
             Next i
             ' The Integer 1 becomes the text "1". Any change to the grid size resets the start
             ' position to the first slot.

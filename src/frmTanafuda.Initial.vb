@@ -299,19 +299,19 @@ Partial Friend Class frmTanafuda
 				OptionStyle_1.Checked = True
         End Select
 
-        Dim cntX As Short
-        Dim cntY As Short
+        Dim intPosCount As Short
+        Dim intPos As Short
 
 		' Positions run from 1 to rows times columns. For example, 3 rows by 4 columns gives start
 		' positions 1 to 12. The counts are read back from the combo text set above. Short
 		' arithmetic throws OverflowException on a product above 32767. The list is emptied first:
 		' setting the counts above may already have filled it (SetStartPos), and a form opened
 		' again keeps its old items.
-		cntX = CShort(cmbCountH.Text) * CShort(cmbCountW.Text)
+		intPosCount = CShort(cmbCountH.Text) * CShort(cmbCountW.Text)
 		cmbStartPos.Items.Clear()
-		For cntY = 1 To cntX
-			cmbStartPos.Items.Add(CStr(cntY))
-		Next cntY
+		For intPos = 1 To intPosCount
+			cmbStartPos.Items.Add(CStr(intPos))
+		Next intPos
 		' The start position is not taken from the saved design; it always begins at the first
 		' tag. With Option Strict Off the number is converted to the text "1".
 		cmbStartPos.Text = 1
