@@ -15,16 +15,16 @@ Partial Friend Class frmTanafuda
                 ' FromOle reads values with the high bit set as system colours: &H80000005 is the
                 ' window background and &H8000000F the button face. The font labels look active
                 ' while the part is on and greyed while it is off.
-                lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             Else
                 bytAlt = 0
-                lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                 cmdFont_Alt.Enabled = False
             End If
 
@@ -509,15 +509,15 @@ Partial Friend Class frmTanafuda
             ' The currency mark's off state is detected by this exact item text. Renaming the list
             ' item would leave the mark's font controls enabled.
             If cmbYMark.Text = "何も付けない" Then
-                lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                 cmdFont_Ymark.Enabled = False
             Else
                 cmdFont_Ymark.Enabled = True
-                lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             End If
 
             If strDesignName <> "" Then

@@ -658,19 +658,19 @@ Partial Friend Class frmTanafuda
                 cmdFont_Header.Enabled = True
                 ' These OLE colour values switch the label backgrounds between the enabled and
                 ' disabled look.
-                lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 
             Else
                 txtSale.Enabled = False
 
                 FrameHeader.Enabled = False
-                lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 
                 cmdFont_Header.Enabled = False
             End If
@@ -696,16 +696,16 @@ Partial Friend Class frmTanafuda
                 ' This writes bytGoodNum to the shared module state at once, not only to the form.
                 mdlCapricorn.bytGoodNum = CByte(1)
                 cmdFont_Hinban.Enabled = True
-                lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             Else
                 mdlCapricorn.bytGoodNum = CByte(0)
-                lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                 cmdFont_Hinban.Enabled = False
             End If
 

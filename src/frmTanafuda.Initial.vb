@@ -91,20 +91,20 @@ Partial Friend Class frmTanafuda
 				' &H80000005 and &H8000000F are OLE system colour references for window background
 				' and button face. Enabled labels look like input fields, and disabled ones match
 				' the form. The same pair is used for every section below.
-				lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case 1
 				cmbYMark.Text = "「円」を付ける"
 				cmdFont_Ymark.Enabled = True
-				lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case 2
 				cmbYMark.Text = "何も付けない"
-				lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblFontName_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontSize_YMark.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontStyle_Ymark.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 				cmdFont_Ymark.Enabled = False
 		End Select
 		
@@ -152,15 +152,15 @@ Partial Friend Class frmTanafuda
 		Select Case bytHeader
 			Case 1
 				cmdFont_Header.Enabled = True
-				lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case 0
-				lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblFontName_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontSize_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontStyle_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblAlign_Header.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 				cmdFont_Header.Enabled = False
 		End Select
 		'---------------------------------------------------
@@ -183,15 +183,15 @@ Partial Friend Class frmTanafuda
 		Select Case bytGoodNum
 			Case 1
 				cmdFont_Hinban.Enabled = True
-				lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case 0
-				lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 				cmdFont_Hinban.Enabled = False
 		End Select
 		
@@ -202,15 +202,15 @@ Partial Friend Class frmTanafuda
 		Select Case bytAlt
 			Case 1
 				cmdFont_Alt.Enabled = True
-				lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case 0
-				lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblFontName_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontSize_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblFontStyle_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblAlign_Alt.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 				cmdFont_Alt.Enabled = False
 		End Select
 		

@@ -108,20 +108,20 @@ Partial Friend Class frmTanafuda
                 Case 0
                     cmbYMark.Text = "「\」を付ける"
                     cmdFont_Ymark.Enabled = True
-                    lblFontName_YMark.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontSize_YMark.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontStyle_Ymark.BackColor = ColorTranslator.FromOle(&H80000005)
+                    lblFontName_YMark.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontSize_YMark.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontStyle_Ymark.BackColor = ColorTranslator.FromOle(vbWindowBackground)
                 Case 1
                     cmbYMark.Text = "「円」を付ける"
                     cmdFont_Ymark.Enabled = True
-                    lblFontName_YMark.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontSize_YMark.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontStyle_Ymark.BackColor = ColorTranslator.FromOle(&H80000005)
+                    lblFontName_YMark.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontSize_YMark.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontStyle_Ymark.BackColor = ColorTranslator.FromOle(vbWindowBackground)
                 Case 2
                     cmbYMark.Text = "何も付けない"
-                    lblFontName_YMark.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontSize_YMark.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontStyle_Ymark.BackColor = ColorTranslator.FromOle(&H8000000F)
+                    lblFontName_YMark.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontSize_YMark.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontStyle_Ymark.BackColor = ColorTranslator.FromOle(vbButtonFace)
                     cmdFont_Ymark.Enabled = False
             End Select
             ' An unknown or missing tax style falls back to option 2.
@@ -162,15 +162,15 @@ Partial Friend Class frmTanafuda
             Select Case CheckHeader.CheckState
                 Case 1
                     cmdFont_Header.Enabled = True
-                    lblFontName_Header.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontSize_Header.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontStyle_Header.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblAlign_Header.BackColor = ColorTranslator.FromOle(&H80000005)
+                    lblFontName_Header.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontSize_Header.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontStyle_Header.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblAlign_Header.BackColor = ColorTranslator.FromOle(vbWindowBackground)
                 Case 0
-                    lblFontName_Header.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontSize_Header.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontStyle_Header.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblAlign_Header.BackColor = ColorTranslator.FromOle(&H8000000F)
+                    lblFontName_Header.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontSize_Header.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontStyle_Header.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblAlign_Header.BackColor = ColorTranslator.FromOle(vbButtonFace)
                     cmdFont_Header.Enabled = False
             End Select
             ' The stored index must exist in the combo list, otherwise assigning it throws. Index
@@ -187,15 +187,15 @@ Partial Friend Class frmTanafuda
             Select Case CheckGoodNum.CheckState
                 Case 1
                     cmdFont_Hinban.Enabled = True
-                    lblFontName_Hinban.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontSize_Hinban.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontStyle_Hinban.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblAlign_Hinban.BackColor = ColorTranslator.FromOle(&H80000005)
+                    lblFontName_Hinban.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontSize_Hinban.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontStyle_Hinban.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblAlign_Hinban.BackColor = ColorTranslator.FromOle(vbWindowBackground)
                 Case 0
-                    lblFontName_Hinban.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontSize_Hinban.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontStyle_Hinban.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblAlign_Hinban.BackColor = ColorTranslator.FromOle(&H8000000F)
+                    lblFontName_Hinban.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontSize_Hinban.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontStyle_Hinban.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblAlign_Hinban.BackColor = ColorTranslator.FromOle(vbButtonFace)
                     cmdFont_Hinban.Enabled = False
             End Select
 
@@ -203,15 +203,15 @@ Partial Friend Class frmTanafuda
             Select Case CheckAlt.CheckState
                 Case 1
                     cmdFont_Alt.Enabled = True
-                    lblFontName_Alt.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontSize_Alt.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblFontStyle_Alt.BackColor = ColorTranslator.FromOle(&H80000005)
-                    lblAlign_Alt.BackColor = ColorTranslator.FromOle(&H80000005)
+                    lblFontName_Alt.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontSize_Alt.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblFontStyle_Alt.BackColor = ColorTranslator.FromOle(vbWindowBackground)
+                    lblAlign_Alt.BackColor = ColorTranslator.FromOle(vbWindowBackground)
                 Case 0
-                    lblFontName_Alt.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontSize_Alt.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblFontStyle_Alt.BackColor = ColorTranslator.FromOle(&H8000000F)
-                    lblAlign_Alt.BackColor = ColorTranslator.FromOle(&H8000000F)
+                    lblFontName_Alt.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontSize_Alt.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblFontStyle_Alt.BackColor = ColorTranslator.FromOle(vbButtonFace)
+                    lblAlign_Alt.BackColor = ColorTranslator.FromOle(vbButtonFace)
                     cmdFont_Alt.Enabled = False
             End Select
 
