@@ -42,7 +42,7 @@ Partial Friend Class frmTanafuda
             For i = 0 To 6
                 ' The name is quoted so that a family name containing spaces stays one font in the
                 ' shorthand.
-                strAreaFontName(i) = """" & mdlCapricorn.strMFontName(i) & """"
+                strAreaFontName(i) = vbWQ & mdlCapricorn.strMFontName(i) & vbWQ
             Next i
 
             For i = 0 To 5

@@ -246,7 +246,7 @@ Partial Friend Class frmTanafuda
 			Next 
 			'エリアのフォント名
 			For i = 0 To 6
-				strAreaFontName(i) = """" & strMFontName(i) & """"
+				strAreaFontName(i) = vbWQ & strMFontName(i) & vbWQ
 			Next 
 			'エリアの行頭揃え
 			For i = 0 To 5

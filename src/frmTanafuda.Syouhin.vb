@@ -75,7 +75,7 @@ Partial Class frmTanafuda
                 Case 1
                     ' Builds an HTML IMG tag that points at the logo file, with its width and
                     ' height quoted. Example: width 120 gives width="120".
-                    strLogoString = "<IMG SRC=" & Chr(34) & "file://" & strLogoName & Chr(34) & " width=" & Chr(34) & lngLogoWidth & Chr(34) & " height=" & Chr(34) & lngLogoHeight & Chr(34) & ">"
+                    strLogoString = "<IMG SRC=" & vbWQ & "file://" & strLogoName & vbWQ & " width=" & vbWQ & lngLogoWidth & vbWQ & " height=" & vbWQ & lngLogoHeight & vbWQ & ">"
                     ' Turns Windows path separators into forward slashes for the file URL. Only
                     ' the path part of this string contains backslashes.
                     strLogoString = Replace(strLogoString, "\", "/")
