@@ -46,8 +46,7 @@ Partial Friend Class frmTanafuda
             ' reloaded with the current temp.html.
             frmWebBrowser.WebBrowser1.Navigate(New Uri("file://" + strAppDataPath + "\temp.html"))
             frmWebBrowser.ToolStripStatusLabel1.Text = strAppDataPath + "\temp.html"
-            Dim strTitle As String = "印刷用ブラウザ　[棚札]"
-            frmWebBrowser.Text = strTitle
+            frmWebBrowser.Text = "印刷用ブラウザ　[棚札]"
             If frmWebBrowser.Visible = False Then
                 frmWebBrowser.Show(Me)
             Else

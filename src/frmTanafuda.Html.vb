@@ -694,14 +694,14 @@ Partial Friend Class frmTanafuda
 
             If CheckGoodNum.CheckState = CheckState.Checked Then
                 ' This writes bytGoodNum to the shared module state at once, not only to the form.
-                mdlCapricorn.bytGoodNum = CByte(1)
+                mdlCapricorn.bytGoodNum = 1
                 cmdFont_Hinban.Enabled = True
                 lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
                 lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
                 lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
                 lblAlign_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             Else
-                mdlCapricorn.bytGoodNum = CByte(0)
+                mdlCapricorn.bytGoodNum = 0
                 lblFontName_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                 lblFontSize_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                 lblFontStyle_Hinban.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)

@@ -29,8 +29,8 @@ Partial Class frmTanafuda
     ''' </summary>
     Public Sub mnuDafaultAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuDafaultAll.Click
         If strDesignName <> "" And blnDChanged = True Then
-            Dim var As Short = MsgBox(Dir(strDesignName) & " は更新されています." & vbCrLf & "更新を保存しますか?", MsgBoxStyle.YesNo, "デザインの変更確認")
-            If var = MsgBoxResult.Yes Then WriteDesign()
+            Dim iAns As Short = MsgBox(Dir(strDesignName) & " は更新されています." & vbCrLf & "更新を保存しますか?", MsgBoxStyle.YesNo, "デザインの変更確認")
+            If iAns = MsgBoxResult.Yes Then WriteDesign()
         End If
         ' The prompt runs before the reset, so a "Yes" answer is handled while the edited design
         ' is still loaded.
@@ -46,8 +46,8 @@ Partial Class frmTanafuda
     ''' </summary>
     Public Sub mnuDefaultTab_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuDefaultTab.Click
         If strDesignName <> "" And blnDChanged = True Then
-            Dim var As Short = MsgBox(Dir(strDesignName) & " は更新されています." & vbCrLf & "更新を保存しますか?", MsgBoxStyle.YesNo, "デザインの変更確認")
-            If var = MsgBoxResult.Yes Then WriteDesign()
+            Dim iAns As Short = MsgBox(Dir(strDesignName) & " は更新されています." & vbCrLf & "更新を保存しますか?", MsgBoxStyle.YesNo, "デザインの変更確認")
+            If iAns = MsgBoxResult.Yes Then WriteDesign()
         End If
         SetDefaultB()
         Me.Text = "棚札作成ツール"
@@ -57,12 +57,12 @@ Partial Class frmTanafuda
 
     Public Sub mnuDsgnOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuDsgnOpen.Click
         Try
-            Dim var As Short
+            Dim iAns As Short
             ' Saving happens before the dialog opens, so it has already taken place even if the
             ' user then cancels the open.
             If strDesignName <> "" And blnDChanged = True Then
-                var = MsgBox(Dir(strDesignName) & " は更新されています." & vbCrLf & "更新を保存しますか?", MsgBoxStyle.YesNo, "デザインの変更確認")
-                If var = MsgBoxResult.Yes Then WriteDesign()
+                iAns = MsgBox(Dir(strDesignName) & " は更新されています." & vbCrLf & "更新を保存しますか?", MsgBoxStyle.YesNo, "デザインの変更確認")
+                If iAns = MsgBoxResult.Yes Then WriteDesign()
             End If
             With OpenFileDialog1
                 .FileName = ""

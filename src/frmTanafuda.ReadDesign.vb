@@ -373,15 +373,15 @@ Partial Friend Class frmTanafuda
             ' A missing or non-numeric barcode image height defaults to "40".
             tempStr = GetIniFile(strDesignName, "JAN", "TH")
             If IsNumeric(tempStr) Then
-                cmbJanImageHeight.Text() = tempStr
+                cmbJanImageHeight.Text = tempStr
             Else
-                cmbJanImageHeight.Text() = "40"
+                cmbJanImageHeight.Text = "40"
             End If
 
             ' The load always ends on the first tab, but only if nothing above threw.
             TabControl1.SelectedIndex = 0
 
-        Catch exx As System.Exception
+        Catch ex As System.Exception
             ' Err holds the caught exception's number and description. Str adds a leading space
             ' for non-negative numbers. Controls set before the failure keep their new values,
             ' and the design is left unnamed, as after a standard design is chosen.
