@@ -132,7 +132,7 @@ Partial Friend Class frmTanafuda
             ' layout is written for.
             strData(bytWriteNum) = "<meta http-equiv=""X-UA-Compatible"" content=""IE=EmulateIE7"">"
             bytWriteNum += 1
-            ' The page declares Shift_JIS, so the bytes written below must be in that encoding for
+            ' The page declares the system's default encoding, the one PrintLine writes below, for
             ' the Japanese text to display.
             strData(bytWriteNum) = "<meta http-equiv=""content-type"" content=""text/html; charset=" & System.Text.Encoding.Default.WebName & """>"
             bytWriteNum += 1
