@@ -180,17 +180,17 @@ ErrorHandler:
             Case System.Windows.Forms.CheckState.Checked
                 bytCGoodNum = 1
                 cmdCFont_0.Enabled = True
-                lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
+                lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             Case System.Windows.Forms.CheckState.Unchecked
                 bytCGoodNum = 0
                 cmdCFont_0.Enabled = False
-                lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
+                lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
         End Select
         'Sets changed flag if there is a loaded design
         If strCDesignName <> "" Then
@@ -215,17 +215,17 @@ ErrorHandler:
             Case System.Windows.Forms.CheckState.Checked
                 bytCGoodName = 1
                 cmdCFont_1.Enabled = True
-                lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
+                lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             Case System.Windows.Forms.CheckState.Unchecked
                 bytCGoodName = 0
                 cmdCFont_1.Enabled = False
-                lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
+                lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
         End Select
         'Sets changed flag if there is a loaded design
         If strCDesignName <> "" Then
@@ -252,17 +252,17 @@ ErrorHandler:
                 ' cmdCFont_3 and its labels follow this box, not CheckCZeikomi's own font row
                 ' number.
                 cmdCFont_3.Enabled = True
-                lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
+                lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             Case System.Windows.Forms.CheckState.Unchecked
                 bytCZeikomi = 0
                 cmdCFont_3.Enabled = False
-                lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
+                lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
         End Select
         'If checked, also enables modify tax and border
         If CheckCZeikomi.CheckState = System.Windows.Forms.CheckState.Checked Then
@@ -628,17 +628,17 @@ ErrorHandler:
             Case System.Windows.Forms.CheckState.Checked
                 bytCHontai = 1
                 cmdCFont_4.Enabled = True
-                lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
-                lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005) '&H5 is windowsbackground color, appearance then normal
+                lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
             Case System.Windows.Forms.CheckState.Unchecked
                 bytCHontai = 0
                 cmdCFont_4.Enabled = False
-                lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
-                lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F) '&HF is control color, appearance then buttonface
+                lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
         End Select
         'Sets changed flag if there is a loaded design
         If strCDesignName <> "" Then

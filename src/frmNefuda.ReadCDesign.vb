@@ -253,43 +253,43 @@ Partial Friend Class frmNefuda
 		Select Case CheckHinban.CheckState
 			Case System.Windows.Forms.CheckState.Checked
 				cmdCFont_0.Enabled = True
-				' FromOle reads values with the high bit set as system color indices: &H80000005
-				' is the window background and &H8000000F the button face, so enabled labels look
-				' editable and disabled ones greyed.
-				lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				' FromOle reads values with the high bit set as system color indices: vbWindowBackground
+				' (&H80000005) is the window background and vbButtonFace (&H8000000F) the button face, so
+				' enabled labels look editable and disabled ones greyed.
+				lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case System.Windows.Forms.CheckState.Unchecked
 				cmdCFont_0.Enabled = False
-				lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblCFontName_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontSize_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontStyle_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCAlign_0.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 		End Select
 		
 		Select Case CheckName.CheckState
 			Case System.Windows.Forms.CheckState.Checked
 				cmdCFont_1.Enabled = True
-				lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case System.Windows.Forms.CheckState.Unchecked
 				cmdCFont_1.Enabled = False
-				lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblCFontName_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontSize_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontStyle_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCAlign_1.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 		End Select
 		
 		Select Case CheckBoxCKakaku.CheckState
 			Case System.Windows.Forms.CheckState.Checked
 				cmdCFont_2.Enabled = True
-				lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 				' With price off, the currency mark and both tax options are disabled too. Their
 				' check states stay as loaded, and CheckCZeikomi still drives the _3 controls
 				' below.
@@ -298,10 +298,10 @@ Partial Friend Class frmNefuda
 				CheckBoxCZeihyuji.Enabled = True
 			Case System.Windows.Forms.CheckState.Unchecked
 				cmdCFont_2.Enabled = False
-				lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 				cmbYMark.Enabled = False
 				CheckCZeikomi.Enabled = False
 				CheckBoxCZeihyuji.Enabled = False
@@ -310,31 +310,31 @@ Partial Friend Class frmNefuda
 		Select Case CheckCZeikomi.CheckState
 			Case System.Windows.Forms.CheckState.Checked
 				cmdCFont_3.Enabled = True
-				lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case System.Windows.Forms.CheckState.Unchecked
 				cmdCFont_3.Enabled = False
-				lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblCFontName_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontSize_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontStyle_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCAlign_3.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 		End Select
 		
 		Select Case CheckCHontai.CheckState
 			Case System.Windows.Forms.CheckState.Checked
 				cmdCFont_4.Enabled = True
-				lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-				lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+				lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
 			Case System.Windows.Forms.CheckState.Unchecked
 				cmdCFont_4.Enabled = False
-				lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-				lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+				lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 		End Select
 		
 		If CheckJanCode.CheckState = System.Windows.Forms.CheckState.Checked Then

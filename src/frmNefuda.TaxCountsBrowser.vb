@@ -25,13 +25,13 @@ Partial Friend Class frmNefuda
                 CheckCHontai.Enabled = False
                 cmdCFont_4.Enabled = False
                 ' The high bit makes FromOle map these values to Windows system colours, so they
-                ' follow the theme. &H8000000F is used wherever a font button is disabled and
-                ' &H80000005 wherever it is enabled, so the labels' look stays paired with
+                ' follow the theme. vbButtonFace is used wherever a font button is disabled and
+                ' vbWindowBackground wherever it is enabled, so the labels' look stays paired with
                 ' cmdCFont's Enabled state.
-                lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                lblCFontName_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontSize_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCFontStyle_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                lblCAlign_4.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
             End If
 
             'データｻｲｽﾞ使用のとき
@@ -69,10 +69,10 @@ Partial Friend Class frmNefuda
                 Case System.Windows.Forms.CheckState.Checked
                     bytCPrice = 1
                     cmdCFont_2.Enabled = True
-                    lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                    lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                    lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-                    lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                    lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                    lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                    lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
+                    lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbWindowBackground)
                     CheckBoxCZeihyuji.Enabled = True
                     CheckCZeikomi.Enabled = True
                     ' This uses the same index test as ComboBox消費税_SelectedIndexChanged, so the 本体
@@ -86,10 +86,10 @@ Partial Friend Class frmNefuda
                 Case System.Windows.Forms.CheckState.Unchecked
                     bytCPrice = 0
                     cmdCFont_2.Enabled = False
-                    lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                    lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                    lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
-                    lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                    lblCFontName_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                    lblCFontSize_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                    lblCFontStyle_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
+                    lblCAlign_2.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                     ' Setting CheckState here raises CheckedChanged on each box whose state
                     ' actually changes, so CheckBoxCZeihyuji_CheckedChanged may also mark the
                     ' design changed.
