@@ -11,7 +11,7 @@ Partial Class frmNefuda
             ' set before ShowForm, because dlgFont reads it.
             intWhichFont = 10
             'Shows form
-            ShowForm(dlgFont, 1, Me)
+            ShowForm(dlgFont, FormShowConstants.Modal, Me)
             ' The cursor is reset here and again in Catch, so a failure in ShowForm does not leave
             ' the wait cursor showing.
             Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -38,7 +38,7 @@ Partial Class frmNefuda
             ' 11 goes with cmdCFont_1. See cmdCFont_0 for the mapping.
             intWhichFont = 11
             'Show form
-            ShowForm(dlgFont, 1, Me)
+            ShowForm(dlgFont, FormShowConstants.Modal, Me)
             Cursor.Current = System.Windows.Forms.Cursors.Default
             'Sets changed flag if there is a loaded design
             If strCDesignName <> "" Then
@@ -61,7 +61,7 @@ Partial Class frmNefuda
             ' 12 goes with cmdCFont_2.
             intWhichFont = 12
             'Show form
-            ShowForm(dlgFont, 1, Me)
+            ShowForm(dlgFont, FormShowConstants.Modal, Me)
             Cursor.Current = System.Windows.Forms.Cursors.Default
             'Sets changed flag if there is a loaded design
             If strCDesignName <> "" Then
@@ -84,7 +84,7 @@ Partial Class frmNefuda
             ' 13 goes with cmdCFont_3, whose use is switched by CheckCZeikomi.
             intWhichFont = 13
             'Show form
-            ShowForm(dlgFont, 1, Me)
+            ShowForm(dlgFont, FormShowConstants.Modal, Me)
             Cursor.Current = System.Windows.Forms.Cursors.Default
             'Sets changed flag if there is a loaded design
             If strCDesignName <> "" Then
@@ -602,7 +602,7 @@ ErrorHandler:
             ' 14 goes with cmdCFont_4, whose use is switched by CheckCHontai.
             intWhichFont = 14
             'Shows form
-            ShowForm(dlgFont, 1, Me)
+            ShowForm(dlgFont, FormShowConstants.Modal, Me)
             Cursor.Current = Cursors.Default
             'Sets changed flag if there is a loaded design
             If strCDesignName <> "" Then

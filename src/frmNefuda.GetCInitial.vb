@@ -180,7 +180,7 @@ Partial Class frmNefuda
 
 
         'JANコードが選択されていなかったら数値菜単の選択を不可にする
-        If CheckJanCode.CheckState = 1 Then
+        If CheckJanCode.CheckState = System.Windows.Forms.CheckState.Checked Then
             OptionNum_0.Enabled = True
             OptionNum_1.Enabled = True
         Else
@@ -191,18 +191,18 @@ Partial Class frmNefuda
 
         ' Only 1 enables a fixed width. Any other value clears the box and locks the spin control.
         If bytCCardWidthStyle = 1 Then
-            Me.CheckCardWidth.CheckState = 1
+            Me.CheckCardWidth.CheckState = System.Windows.Forms.CheckState.Checked
             Me.NUDCardWidth.Enabled = True
         Else
-            Me.CheckCardWidth.CheckState = 0
+            Me.CheckCardWidth.CheckState = System.Windows.Forms.CheckState.Unchecked
             Me.NUDCardWidth.Enabled = False
         End If
 
         If bytCCardHeightStyle = 1 Then
-            Me.CheckCardHeight.CheckState = 1
+            Me.CheckCardHeight.CheckState = System.Windows.Forms.CheckState.Checked
             Me.NUDCardHeight.Enabled = True
         Else
-            Me.CheckCardHeight.CheckState = 0
+            Me.CheckCardHeight.CheckState = System.Windows.Forms.CheckState.Unchecked
             Me.NUDCardHeight.Enabled = False
         End If
 
