@@ -60,7 +60,7 @@ Partial Class frmNefuda
         Dim strGoodNum As String = ""
 
         '商品名テキスト
-        Dim strGoodNum2 As String = ""
+        Dim strGoodName As String = ""
 
         '価格(税込/税抜)テキスト
         Dim strKakaku As String = ""
@@ -117,9 +117,9 @@ Partial Class frmNefuda
             ' Any bytCGoodName other than 1 leaves the name empty, since the variable starts as
             ' "".
             Case 1
-                strGoodNum2 = "サンプル商品"
+                strGoodName = "サンプル商品"
             Case 2
-                strGoodNum2 = ""
+                strGoodName = ""
         End Select
 
         '価格
@@ -463,7 +463,7 @@ Partial Class frmNefuda
                                 & "<table class=""inside"" border=""0"" cellspacing=""0"">" _
                                 & "<tr><td align=""" & strLogoAlign & """ colspan=""2"">" & strLogo & "</td></tr>" _
                                 & "<tr><td class=""area1"" colspan=""2"">" & strGoodNum & "</td></tr>" _
-                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td>" _
                                 & "<td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "<tr><td colspan=""2""><div align=""center"">" & strJanImg & "</div></td></tr>" _
@@ -485,7 +485,7 @@ Partial Class frmNefuda
                                 & "<tr><td><div align=""center"">" & strJanImg & "</div></td></tr>" _
                                 & "<tr><td class=""area6"">" & strJanCode & "</td></tr>" _
                                 & "</table></td></tr>" _
-                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td>" _
                                 & "<td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "</table></div></td></tr></table>"
@@ -500,7 +500,7 @@ Partial Class frmNefuda
                                 & "<table class=""inside"" border=""0"" cellspacing=""0"">" _
                                 & "<tr><td align=""" & strLogoAlign & """>" & strLogo & "</td></tr>" _
                                 & "<tr><td class=""area1"">" & strGoodNum & "</td></tr>" _
-                                & "<tr><td class=""area2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td></tr>" _
                                 & "<tr><td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "<tr><td><div align=""center"">" & strJanImg & "</div></td></tr>" _
@@ -521,7 +521,7 @@ Partial Class frmNefuda
                                 & "<tr><td><div align=""center"">" & strJanImg & "</div></td></tr>" _
                                 & "<tr><td class=""area6"">" & strJanCode & "</td></tr>" _
                                 & "</table></td></tr>" _
-                                & "<tr><td class=""area2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td></tr>" _
                                 & "<tr><td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "</table></div></td></tr></table>"
@@ -539,7 +539,7 @@ Partial Class frmNefuda
                                 & "<table class=""inside"" border=""0"" cellspacing=""0"">" _
                                 & "<tr><td align=""" & strLogoAlign & """ colspan=""2"">" & strLogo & "</td></tr>" _
                                 & "<tr><td class=""area1"" colspan=""2"">" & strGoodNum & "</td></tr>" _
-                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td>" _
                                 & "<td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "<tr><td class=""area4"" colspan=""2"">" & strHontai & "</td></tr>" _
@@ -560,7 +560,7 @@ Partial Class frmNefuda
                                 & "<tr><td><div align=""center"">" & strJanImg & "</div></td></tr>" _
                                 & "<tr><td class=""area6"">" & strJanCode & "</td></tr>" _
                                 & "</table></td></tr>" _
-                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"" colspan=""2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td>" _
                                 & "<td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "<tr><td class=""area4"" colspan=""2"">" & strHontai & "</td></tr>" _
@@ -576,7 +576,7 @@ Partial Class frmNefuda
                                 & "<table class=""inside"" border=""0"" cellspacing=""0"">" _
                                 & "<tr><td align=""" & strLogoAlign & """>" & strLogo & "</td></tr>" _
                                 & "<tr><td class=""area1"">" & strGoodNum & "</td></tr>" _
-                                & "<tr><td class=""area2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td></tr>" _
                                 & "<tr><td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "<tr><td class=""area4"">" & strHontai & "</td></tr>" _
@@ -598,7 +598,7 @@ Partial Class frmNefuda
                                 & "<tr><td><div align=""center"">" & strJanImg & "</div></td></tr>" _
                                 & "<tr><td class=""area6"">" & strJanCode & "</td></tr>" _
                                 & "</table></td></tr>" _
-                                & "<tr><td class=""area2"">" & strGoodNum2 & "</td></tr>" _
+                                & "<tr><td class=""area2"">" & strGoodName & "</td></tr>" _
                                 & "<tr><td class=""area31"">" & strYMark & strKakaku & strYMarkAF & "</td></tr>" _
                                 & "<tr><td class=""area33"">" & strZeikomi & "</td></tr>" _
                                 & "<tr><td class=""area4"">" & strHontai & "</td></tr>" _

@@ -18,7 +18,7 @@ Partial Friend Class frmNefuda
 	''' </summary>
 	Private Sub SetSyouhin()
 
-		Dim Block1 As Integer
+		Dim intSlot As Integer
 
 
 		Dim intCGoodNum(9) As Integer
@@ -56,17 +56,17 @@ Partial Friend Class frmNefuda
 		If intDummyPos > 0 Then
 			' Only the first intDummyPos slots are set to empty text here; product slots start at
 			' index intDummyPos.
-			For Block1 = 0 To intDummyPos - 1
+			For intSlot = 0 To intDummyPos - 1
 
-				strCHinban(Block1) = ""
+				strCHinban(intSlot) = ""
 
-				strCHinmei(Block1) = ""
+				strCHinmei(intSlot) = ""
 
-				strCPrice(Block1) = ""
+				strCPrice(intSlot) = ""
 
-				strCJanCode(Block1) = ""
+				strCJanCode(intSlot) = ""
 
-				strCJanNum(Block1) = ""
+				strCJanNum(intSlot) = ""
 
 			Next 
 		End If
@@ -93,9 +93,9 @@ Partial Friend Class frmNefuda
 
 				'品番
 
-				For Block1 = intDummyPos To intDummyPos + intCGoodNum(0) - 1
+				For intSlot = intDummyPos To intDummyPos + intCGoodNum(0) - 1
 
-					strCHinban(Block1) = lblHinban_0.Text
+					strCHinban(intSlot) = lblHinban_0.Text
 
 					' Lets the form repaint and handle input while the tags are filled. This also
 					' means button clicks and other events can run in the middle of this method.
@@ -103,78 +103,78 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				' A finished For leaves Block1 one past its last value, and the start and end are
+				' A finished For leaves intSlot one past its last value, and the start and end are
 				' fixed on entry, so each product continues where the previous one stopped.
-				' Example: two blank slots and counts 3 and 1 give slots 2 to 4, then Block1 is 5
+				' Example: two blank slots and counts 3 and 1 give slots 2 to 4, then intSlot is 5
 				' and the next product gets slot 5 only. A count of 0 runs no pass and leaves
-				' Block1 unchanged.
-				For Block1 = Block1 To Block1 + intCGoodNum(1) - 1
+				' intSlot unchanged.
+				For intSlot = intSlot To intSlot + intCGoodNum(1) - 1
 
-					strCHinban(Block1) = lblHinban_1.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(2) - 1
-
-					strCHinban(Block1) = lblHinban_2.Text
+					strCHinban(intSlot) = lblHinban_1.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(3) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(2) - 1
 
-					strCHinban(Block1) = lblHinban_3.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(4) - 1
-
-					strCHinban(Block1) = lblHinban_4.Text
+					strCHinban(intSlot) = lblHinban_2.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(5) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(3) - 1
 
-					strCHinban(Block1) = lblHinban_5.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(6) - 1
-
-					strCHinban(Block1) = lblHinban_6.Text
+					strCHinban(intSlot) = lblHinban_3.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(7) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(4) - 1
 
-					strCHinban(Block1) = lblHinban_7.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(8) - 1
-
-					strCHinban(Block1) = lblHinban_8.Text
+					strCHinban(intSlot) = lblHinban_4.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(9) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(5) - 1
 
-					strCHinban(Block1) = lblHinban_9.Text
+					strCHinban(intSlot) = lblHinban_5.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(6) - 1
+
+					strCHinban(intSlot) = lblHinban_6.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(7) - 1
+
+					strCHinban(intSlot) = lblHinban_7.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(8) - 1
+
+					strCHinban(intSlot) = lblHinban_8.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(9) - 1
+
+					strCHinban(intSlot) = lblHinban_9.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
@@ -185,8 +185,8 @@ Partial Friend Class frmNefuda
 
 				' With the field turned off, every slot from 0 to lngCount is blanked, blank
 				' leading slots included.
-				For Block1 = 0 To lngCount
-					strCHinban(Block1) = ""
+				For intSlot = 0 To lngCount
+					strCHinban(intSlot) = ""
 					System.Windows.Forms.Application.DoEvents()
 				Next 
 
@@ -198,81 +198,81 @@ Partial Friend Class frmNefuda
 
 				'品名
 
-				For Block1 = intDummyPos To intDummyPos + intCGoodNum(0) - 1
+				For intSlot = intDummyPos To intDummyPos + intCGoodNum(0) - 1
 
-					strCHinmei(Block1) = lblName_0.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(1) - 1
-
-					strCHinmei(Block1) = lblName_1.Text
+					strCHinmei(intSlot) = lblName_0.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(2) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(1) - 1
 
-					strCHinmei(Block1) = lblName_2.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(3) - 1
-
-					strCHinmei(Block1) = lblName_3.Text
+					strCHinmei(intSlot) = lblName_1.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(4) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(2) - 1
 
-					strCHinmei(Block1) = lblName_4.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(5) - 1
-
-					strCHinmei(Block1) = lblName_5.Text
+					strCHinmei(intSlot) = lblName_2.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(6) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(3) - 1
 
-					strCHinmei(Block1) = lblName_6.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(7) - 1
-
-					strCHinmei(Block1) = lblName_7.Text
+					strCHinmei(intSlot) = lblName_3.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(8) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(4) - 1
 
-					strCHinmei(Block1) = lblName_8.Text
+					strCHinmei(intSlot) = lblName_4.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(9) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(5) - 1
 
-					strCHinmei(Block1) = lblName_9.Text
+					strCHinmei(intSlot) = lblName_5.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(6) - 1
+
+					strCHinmei(intSlot) = lblName_6.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(7) - 1
+
+					strCHinmei(intSlot) = lblName_7.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(8) - 1
+
+					strCHinmei(intSlot) = lblName_8.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(9) - 1
+
+					strCHinmei(intSlot) = lblName_9.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
@@ -281,8 +281,8 @@ Partial Friend Class frmNefuda
 
 			Case 0
 
-				For Block1 = 0 To lngCount
-					strCHinmei(Block1) = ""
+				For intSlot = 0 To lngCount
+					strCHinmei(intSlot) = ""
 					System.Windows.Forms.Application.DoEvents()
 				Next 
 
@@ -292,81 +292,81 @@ Partial Friend Class frmNefuda
 			Case 1
 
 				'金額
-				For Block1 = intDummyPos To intDummyPos + intCGoodNum(0) - 1
+				For intSlot = intDummyPos To intDummyPos + intCGoodNum(0) - 1
 
-					strCPrice(Block1) = lblPrice_0.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(1) - 1
-
-					strCPrice(Block1) = lblPrice_1.Text
+					strCPrice(intSlot) = lblPrice_0.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(2) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(1) - 1
 
-					strCPrice(Block1) = lblPrice_2.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(3) - 1
-
-					strCPrice(Block1) = lblPrice_3.Text
+					strCPrice(intSlot) = lblPrice_1.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(4) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(2) - 1
 
-					strCPrice(Block1) = lblPrice_4.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(5) - 1
-
-					strCPrice(Block1) = lblPrice_5.Text
+					strCPrice(intSlot) = lblPrice_2.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(6) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(3) - 1
 
-					strCPrice(Block1) = lblPrice_6.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(7) - 1
-
-					strCPrice(Block1) = lblPrice_7.Text
+					strCPrice(intSlot) = lblPrice_3.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(8) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(4) - 1
 
-					strCPrice(Block1) = lblPrice_8.Text
+					strCPrice(intSlot) = lblPrice_4.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(9) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(5) - 1
 
-					strCPrice(Block1) = lblPrice_9.Text
+					strCPrice(intSlot) = lblPrice_5.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(6) - 1
+
+					strCPrice(intSlot) = lblPrice_6.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(7) - 1
+
+					strCPrice(intSlot) = lblPrice_7.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(8) - 1
+
+					strCPrice(intSlot) = lblPrice_8.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(9) - 1
+
+					strCPrice(intSlot) = lblPrice_9.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
@@ -398,81 +398,81 @@ Partial Friend Class frmNefuda
 
 					Case 1
 
-						For Block1 = intDummyPos To intDummyPos + intCGoodNum(0) - 1
+						For intSlot = intDummyPos To intDummyPos + intCGoodNum(0) - 1
 
-							strCHontai(Block1) = lblHontai_0.Text
-
-							System.Windows.Forms.Application.DoEvents()
-
-						Next 
-
-						For Block1 = Block1 To Block1 + intCGoodNum(1) - 1
-
-							strCHontai(Block1) = lblHontai_1.Text
+							strCHontai(intSlot) = lblHontai_0.Text
 
 							System.Windows.Forms.Application.DoEvents()
 
 						Next 
 
-						For Block1 = Block1 To Block1 + intCGoodNum(2) - 1
+						For intSlot = intSlot To intSlot + intCGoodNum(1) - 1
 
-							strCHontai(Block1) = lblHontai_2.Text
-
-							System.Windows.Forms.Application.DoEvents()
-
-						Next 
-
-						For Block1 = Block1 To Block1 + intCGoodNum(3) - 1
-
-							strCHontai(Block1) = lblHontai_3.Text
+							strCHontai(intSlot) = lblHontai_1.Text
 
 							System.Windows.Forms.Application.DoEvents()
 
 						Next 
 
-						For Block1 = Block1 To Block1 + intCGoodNum(4) - 1
+						For intSlot = intSlot To intSlot + intCGoodNum(2) - 1
 
-							strCHontai(Block1) = lblHontai_4.Text
-
-							System.Windows.Forms.Application.DoEvents()
-
-						Next 
-
-						For Block1 = Block1 To Block1 + intCGoodNum(5) - 1
-
-							strCHontai(Block1) = lblHontai_5.Text
+							strCHontai(intSlot) = lblHontai_2.Text
 
 							System.Windows.Forms.Application.DoEvents()
 
 						Next 
 
-						For Block1 = Block1 To Block1 + intCGoodNum(6) - 1
+						For intSlot = intSlot To intSlot + intCGoodNum(3) - 1
 
-							strCHontai(Block1) = lblHontai_6.Text
-
-							System.Windows.Forms.Application.DoEvents()
-
-						Next 
-
-						For Block1 = Block1 To Block1 + intCGoodNum(7) - 1
-
-							strCHontai(Block1) = lblHontai_7.Text
+							strCHontai(intSlot) = lblHontai_3.Text
 
 							System.Windows.Forms.Application.DoEvents()
 
 						Next 
 
-						For Block1 = Block1 To Block1 + intCGoodNum(8) - 1
+						For intSlot = intSlot To intSlot + intCGoodNum(4) - 1
 
-							strCHontai(Block1) = lblHontai_8.Text
+							strCHontai(intSlot) = lblHontai_4.Text
 
 							System.Windows.Forms.Application.DoEvents()
 
 						Next 
 
-						For Block1 = Block1 To Block1 + intCGoodNum(9) - 1
+						For intSlot = intSlot To intSlot + intCGoodNum(5) - 1
 
-							strCHontai(Block1) = lblHontai_9.Text
+							strCHontai(intSlot) = lblHontai_5.Text
+
+							System.Windows.Forms.Application.DoEvents()
+
+						Next 
+
+						For intSlot = intSlot To intSlot + intCGoodNum(6) - 1
+
+							strCHontai(intSlot) = lblHontai_6.Text
+
+							System.Windows.Forms.Application.DoEvents()
+
+						Next 
+
+						For intSlot = intSlot To intSlot + intCGoodNum(7) - 1
+
+							strCHontai(intSlot) = lblHontai_7.Text
+
+							System.Windows.Forms.Application.DoEvents()
+
+						Next 
+
+						For intSlot = intSlot To intSlot + intCGoodNum(8) - 1
+
+							strCHontai(intSlot) = lblHontai_8.Text
+
+							System.Windows.Forms.Application.DoEvents()
+
+						Next 
+
+						For intSlot = intSlot To intSlot + intCGoodNum(9) - 1
+
+							strCHontai(intSlot) = lblHontai_9.Text
 
 							System.Windows.Forms.Application.DoEvents()
 
@@ -481,8 +481,8 @@ Partial Friend Class frmNefuda
 
 					Case 0
 
-						For Block1 = 0 To lngCount
-							strCHontai(Block1) = ""
+						For intSlot = 0 To lngCount
+							strCHontai(intSlot) = ""
 							System.Windows.Forms.Application.DoEvents()
 						Next 
 
@@ -494,89 +494,89 @@ Partial Friend Class frmNefuda
 			' then reads as tax-excluded.
 			Case 0
 
-				For Block1 = intDummyPos To intDummyPos + intCGoodNum(0) - 1
+				For intSlot = intDummyPos To intDummyPos + intCGoodNum(0) - 1
 
-					strCPrice(Block1) = lblHontai_0.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(1) - 1
-
-					strCPrice(Block1) = lblHontai_1.Text
+					strCPrice(intSlot) = lblHontai_0.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(2) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(1) - 1
 
-					strCPrice(Block1) = lblHontai_2.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(3) - 1
-
-					strCPrice(Block1) = lblHontai_3.Text
+					strCPrice(intSlot) = lblHontai_1.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(4) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(2) - 1
 
-					strCPrice(Block1) = lblHontai_4.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(5) - 1
-
-					strCPrice(Block1) = lblHontai_5.Text
+					strCPrice(intSlot) = lblHontai_2.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(6) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(3) - 1
 
-					strCPrice(Block1) = lblHontai_6.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(7) - 1
-
-					strCPrice(Block1) = lblHontai_7.Text
+					strCPrice(intSlot) = lblHontai_3.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(8) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(4) - 1
 
-					strCPrice(Block1) = lblHontai_8.Text
-
-					System.Windows.Forms.Application.DoEvents()
-
-				Next 
-
-				For Block1 = Block1 To Block1 + intCGoodNum(9) - 1
-
-					strCPrice(Block1) = lblHontai_9.Text
+					strCPrice(intSlot) = lblHontai_4.Text
 
 					System.Windows.Forms.Application.DoEvents()
 
 				Next 
 
+				For intSlot = intSlot To intSlot + intCGoodNum(5) - 1
 
-				For Block1 = 0 To lngCount
-					strCHontai(Block1) = ""
+					strCPrice(intSlot) = lblHontai_5.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(6) - 1
+
+					strCPrice(intSlot) = lblHontai_6.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(7) - 1
+
+					strCPrice(intSlot) = lblHontai_7.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(8) - 1
+
+					strCPrice(intSlot) = lblHontai_8.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+				For intSlot = intSlot To intSlot + intCGoodNum(9) - 1
+
+					strCPrice(intSlot) = lblHontai_9.Text
+
+					System.Windows.Forms.Application.DoEvents()
+
+				Next 
+
+
+				For intSlot = 0 To lngCount
+					strCHontai(intSlot) = ""
 					System.Windows.Forms.Application.DoEvents()
 				Next 
 
@@ -631,10 +631,10 @@ Partial Friend Class frmNefuda
 
 			Case 1
 
-				For Block1 = intDummyPos To intDummyPos + intCGoodNum(0) - 1
+				For intSlot = intDummyPos To intDummyPos + intCGoodNum(0) - 1
 
 					' A barcode image is built again for every copy, not once per product.
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_0.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_0.Text, intCJanImageHeight)
 
 					' Decides whether the code digits are printed under the barcode. The image is
 					' built either way.
@@ -642,11 +642,11 @@ Partial Friend Class frmNefuda
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_0.Text
+							strCJanNum(intSlot) = lblJanCode_0.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -654,19 +654,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(1) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(1) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_1.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_1.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_1.Text
+							strCJanNum(intSlot) = lblJanCode_1.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -674,19 +674,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(2) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(2) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_2.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_2.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_2.Text
+							strCJanNum(intSlot) = lblJanCode_2.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -694,19 +694,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(3) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(3) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_3.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_3.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_3.Text
+							strCJanNum(intSlot) = lblJanCode_3.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -714,19 +714,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(4) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(4) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_4.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_4.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_4.Text
+							strCJanNum(intSlot) = lblJanCode_4.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -734,19 +734,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(5) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(5) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_5.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_5.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_5.Text
+							strCJanNum(intSlot) = lblJanCode_5.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -754,19 +754,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(6) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(6) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_6.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_6.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_6.Text
+							strCJanNum(intSlot) = lblJanCode_6.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -774,19 +774,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(7) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(7) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_7.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_7.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_7.Text
+							strCJanNum(intSlot) = lblJanCode_7.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -794,19 +794,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(8) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(8) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_8.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_8.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_8.Text
+							strCJanNum(intSlot) = lblJanCode_8.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -814,19 +814,19 @@ Partial Friend Class frmNefuda
 
 				Next 
 
-				For Block1 = Block1 To Block1 + intCGoodNum(9) - 1
+				For intSlot = intSlot To intSlot + intCGoodNum(9) - 1
 
-					strCJanCode(Block1) = GetBarCodeIMG(lblJanCode_9.Text, intCJanImageHeight)
+					strCJanCode(intSlot) = GetBarCodeIMG(lblJanCode_9.Text, intCJanImageHeight)
 
 					Select Case bytCJanNumber
 
 						Case 1
 
-							strCJanNum(Block1) = lblJanCode_9.Text
+							strCJanNum(intSlot) = lblJanCode_9.Text
 
 						Case 0
 
-							strCJanNum(Block1) = ""
+							strCJanNum(intSlot) = ""
 
 					End Select
 
@@ -848,11 +848,11 @@ Partial Friend Class frmNefuda
 
 lbl_CMain_SetSyouhin_Clear: 
 
-		For Block1 = 0 To lngCount
+		For intSlot = 0 To lngCount
 
-			strCJanCode(Block1) = ""
+			strCJanCode(intSlot) = ""
 
-			strCJanNum(Block1) = ""
+			strCJanNum(intSlot) = ""
 
 			System.Windows.Forms.Application.DoEvents()
 
