@@ -145,11 +145,10 @@ CatchError:
                     '外部ブラウザ
                     If strBrowserPath <> "" And Dir(strBrowserPath) <> "" Then
                         Try
-                            Dim shelltask As Integer
                             ' Both paths are wrapped in quotes so paths containing spaces reach
                             ' the browser as single arguments. Shell starts the browser and
                             ' returns without waiting for it to close.
-                            shelltask = Shell("""" & strBrowserPath & """ """ & Replace(strAppDataPath & "\ctemp.html", "\", System.IO.Path.DirectorySeparatorChar) & """", vbNormalFocus)
+                            Shell("""" & strBrowserPath & """ """ & Replace(strAppDataPath & "\ctemp.html", "\", System.IO.Path.DirectorySeparatorChar) & """", vbNormalFocus)
                             ' Leaves the Select so the fallback after End If does not open a
                             ' second preview.
                             Exit Select
