@@ -7,7 +7,6 @@ Partial Friend Class frmNefuda
     '---------------------------------------------------------------------------------------
     '
     Private Sub SetCValues()
-        Dim TextTemp As String
 
         ' This runs before On Error is set, so an error raised here reaches the caller instead of
         ' the message box below.
@@ -48,9 +47,8 @@ Partial Friend Class frmNefuda
         strCFontAlign(4) = lblCAlign_4.Text
 
         ' 円記号
-        TextTemp = cmbYMark.Text
         ' Only these exact strings match. Any other text, including empty, stores 2.
-        Select Case TextTemp
+        Select Case cmbYMark.Text
             Case "\ マーク"
                 bytCYMark = 0
             Case "円マーク"
