@@ -215,7 +215,7 @@ Friend Class dlgFont
 
                     ' This field has no colour or alignment setting. The swatch is set to a fixed
                     ' system colour and both controls are disabled, and OK writes neither back.
-                    picColor.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                    picColor.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                     cmdColor.Enabled = False
                     cmbAlign.Enabled = False
 
@@ -339,7 +339,7 @@ Friend Class dlgFont
 
                 Case 20
 
-                    picColor.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                    picColor.BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
                     cmdColor.Enabled = False
                     cmbAlign.Enabled = False
 

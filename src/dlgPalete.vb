@@ -50,7 +50,7 @@ Friend Class dlgPalete
         For i = 0 To 16 - 1
             ' Every label starts unhighlighted; the loaded colour is not matched against the
             ' palette, even when it equals a swatch.
-            lblColorName(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            lblColorName(i).BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
             lblColorName(i).ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 0))
         Next i
 
@@ -103,7 +103,7 @@ Exception:
 		' Bound 15 must match the 16 controls in each array; a higher bound fails on the missing
 		' index.
 		For i = 0 To 15
-			lblColorName(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+			lblColorName(i).BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
 			lblColorName(i).ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 0))
 		Next i
 		' Cleared first so that a failed hex conversion leaves no stale code from an earlier pick.
@@ -164,7 +164,7 @@ Exception:
         Dim i As Short
 
         For i = 0 To 15
-            lblColorName(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            lblColorName(i).BackColor = System.Drawing.ColorTranslator.FromOle(vbButtonFace)
             lblColorName(i).ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 0))
         Next i
         lblSelectedColor.Text = ""
