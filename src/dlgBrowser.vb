@@ -82,7 +82,7 @@ ErrorHandler:
 		If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 			Dim buf As String
 			' The label holds the chosen path until OK copies it to strBrowserPath.
-			lblBRPath.Text = CType(OpenFileDialog1.FileName, String)
+			lblBRPath.Text = OpenFileDialog1.FileName
 			buf = Dir(OpenFileDialog1.FileName)
 			buf = StrConv(buf, VbStrConv.Lowercase)
 			buf = Replace(buf, ".exe", "")

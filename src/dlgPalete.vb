@@ -190,8 +190,7 @@ Exception:
 			' unchanged.
 			.Color = PictureBox1.BackColor
 			.FullOpen = True
-			Dim res As DialogResult = .ShowDialog
-			If res = Windows.Forms.DialogResult.OK Then
+			If .ShowDialog = Windows.Forms.DialogResult.OK Then
 				lblSelectedColor.Text = HexColor(System.Drawing.ColorTranslator.ToOle(.Color))
 				PictureBox1.BackColor = .Color
 			End If
