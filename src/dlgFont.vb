@@ -386,7 +386,6 @@ Friend Class dlgFont
             List1.Items.Clear()
             Dim ifcFamilies As New System.Drawing.Text.InstalledFontCollection()
             Dim rgfmFamilies As System.Drawing.FontFamily() = ifcFamilies.Families
-            Dim n_count As Integer = 0
 
             ' Display each font family. 
             Dim fmFamily As System.Drawing.FontFamily

@@ -440,12 +440,11 @@ Partial Friend Class frmTanafuda
                     ' ShowOrgBrowser.
                     If mdlCapricorn.strBrowserPath <> "" And (VB.Dir(mdlCapricorn.strBrowserPath) <> "") Then
 
-                        Dim F As Integer
                         Try
                             ' The browser path and the page path are each quoted so that paths
                             ' with spaces pass as single arguments. The page opened is the
                             ' temp.html written by MakeHtmlFile.
-                            F = VB.Shell("""" & mdlCapricorn.strBrowserPath & """ """ & Replace(mdlCapricorn.strAppDataPath & "\temp.html", "\", System.IO.Path.DirectorySeparatorChar) & """", vbNormalFocus)
+                            VB.Shell("""" & mdlCapricorn.strBrowserPath & """ """ & Replace(mdlCapricorn.strAppDataPath & "\temp.html", "\", System.IO.Path.DirectorySeparatorChar) & """", vbNormalFocus)
                         Catch ex As Exception
                             ' If Shell fails, the user is told and the page is still shown, in the
                             ' built-in browser.

@@ -80,7 +80,7 @@ Partial Friend Class frmTanafuda
 						' The sample is used as the price itself here, and the body price is
 						' worked back from it below.
 						Case 1 'Hon
-							strPrice = VB6.Format(("2350"), "#,##0")
+							strPrice = VB6.Format("2350", "#,##0")
 					End Select
 					Select Case bytTaxStyle
 						Case 0 'No
@@ -92,7 +92,7 @@ Partial Friend Class frmTanafuda
 						Case 2 'Huku
 							Select Case bytIndicate
 								Case 0 'Wa
-									strZeikomi = "(本体価格 " & VB6.Format(("2350"), "#,##0") & "円)"
+									strZeikomi = "(本体価格 " & VB6.Format("2350", "#,##0") & "円)"
 								Case 1 'Hon
 									' This reads back the strPrice set above for the same
 									' bytIndicate. With curTax 0.1, 2350 / 1.1 = 2136.36, which
@@ -118,11 +118,11 @@ Partial Friend Class frmTanafuda
 							Select Case bytIndicate
 								Case 0 'Wa
 									If bytKirisute = 0 Then
-										strZeikomi = "(本体価格 " & VB6.Format(("2350"), "#,##0") & "円、消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt("2350") * curTax), "#,##0") & "円)"
+										strZeikomi = "(本体価格 " & VB6.Format("2350", "#,##0") & "円、消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt("2350") * curTax), "#,##0") & "円)"
 									ElseIf bytKirisute = 1 Then
-										strZeikomi = "(本体価格 " & VB6.Format(("2350"), "#,##0") & "円、消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt("2350") * curTax + 0.5), "#,##0") & "円)"
+										strZeikomi = "(本体価格 " & VB6.Format("2350", "#,##0") & "円、消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt("2350") * curTax + 0.5), "#,##0") & "円)"
 									Else
-										strZeikomi = "(本体価格 " & VB6.Format(("2350"), "#,##0") & "円、消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt("2350") * curTax + 0.99), "#,##0") & "円)"
+										strZeikomi = "(本体価格 " & VB6.Format("2350", "#,##0") & "円、消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(Int(CInt("2350") * curTax + 0.99), "#,##0") & "円)"
 									End If
 								Case 1 'Hon
 									strZeikomi = "(本体価格 " & VB6.Format(Int(CInt(strPrice) / (1 + curTax) + 0.99), "#,##0") & "円、消費税 " & Format(curTax * 100, "###,###,##0.##") & "% " & VB6.Format(CInt(strPrice) - Int(CInt(strPrice) / (1 + curTax) + 0.99), "#,##0") & "円)"
@@ -131,7 +131,7 @@ Partial Friend Class frmTanafuda
 				Case 0 'Hi
 					Select Case bytIndicate
 						Case 0 'Wa
-							strPrice = VB6.Format(("2350"), "#,##0")
+							strPrice = VB6.Format("2350", "#,##0")
 						Case 1 'Hon
 							' Treats the sample as tax-inclusive and shows the rounded-up body
 							' price, e.g. 2137 at 10%. The tax below is the sample less that
